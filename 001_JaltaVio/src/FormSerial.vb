@@ -94,7 +94,7 @@ Public Class FormSerial
                 ' The serial goes on the first line and the key on the second, each passed through
                 ' CriptografarStr. A write error only shows a message and leaves OpRegED False,
                 ' and the database step still runs.
-                Dim FilePath As String = IniPath & "\telterel.red"
+                Dim FilePath As String = IniPath & "\radioesfera.red"
                 Dim sw As System.IO.StreamWriter
 
                 Try
@@ -109,7 +109,7 @@ Public Class FormSerial
 
                 ' The open call is outside every Try, so a failure here escapes the click handler
                 ' itself.
-                Dim SQLConn As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & APPPath & "telterel.mdb;" & _
+                Dim SQLConn As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & APPPath & "radioesfera.mdb;" & _
                            "Jet OLEDB:Database Password=YOUR_MDB_PASSWORD;")
                 SQLConn.Open()
 

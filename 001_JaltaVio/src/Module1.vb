@@ -234,7 +234,7 @@ L1:
 
         Try
             ObjConexaoBanco = New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0;" & _
-                      "Data Source=" & APPPath & "telterel.mdb;" & _
+                      "Data Source=" & APPPath & "radioesfera.mdb;" & _
                       "Jet OLEDB:Database Password=<db-password>;")
             ObjConexaoBanco.Open()
         Catch ErroObjConexaoBanco
@@ -280,7 +280,7 @@ L1:
 
         RegistrarSerial = True
 
-        arquivo = IniPath & "\telterel.red"
+        arquivo = IniPath & "\radioesfera.red"
 
         'Salva o serial no arquivo ini
         Try
@@ -296,7 +296,7 @@ L1:
         'Salva serial no banco de dados
         Try
             ObjConexaoBanco = New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0;" & _
-                      "Data Source=" & APPPath & "telterel.mdb;" & _
+                      "Data Source=" & APPPath & "radioesfera.mdb;" & _
                       "Jet OLEDB:Database Password=<db-password>;")
             ObjConexaoBanco.Open()
 

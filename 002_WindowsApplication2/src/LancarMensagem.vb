@@ -317,18 +317,6 @@ Public Class LancarMensagem
 
     End Sub
 
-    ''' <summary>
-    ''' The winmm MCI command-string call used by both recording buttons. It receives no output
-    ''' buffer and no callback window.
-    ''' </summary>
-    <System.Runtime.InteropServices.DllImport("winmm.dll")> _
-Private Shared Function mciSendString(ByVal command As String, _
-    ByVal buffer As System.Text.StringBuilder, _
-    ByVal bufferSize As Integer, _
-    ByVal hwndCallback As IntPtr) As Integer
-
-    End Function
-
     Public Function GetShortPathName(ByVal LngPth As String) As String
 
         Dim lResult As Long

@@ -5,7 +5,6 @@ Imports System.Data.OleDb
 Imports System.Data
 Module Module1
 
-    Public Declare Function SetErrorMode Lib "Kernel32" (ByVal wMode As Int32) As Int32
     Public Const SEM_NOOPENFILEERRORBOX As Integer = &H8000
     Public Const SEM_FAILCRITICALERRORS As Integer = &H1
 
@@ -110,6 +109,7 @@ Module Module1
 
     'modomenu
     Public OpConcluido As Boolean
+    Public OpSenha As Boolean
     Public OpTipoAtu As Integer
 
     Public MRitmo(1, 23) As Integer 'Grafico
@@ -234,8 +234,6 @@ Module Module1
     Public VHChamadas(100) As Long
 
     Public ModoJukebox As Integer
-
-    Public Declare Function ShowCursor Lib "user32" (ByVal bShow As Long) As Long
 
     Public Sub MarcarModoQualidade(ByVal tCodMusica As Long, ByVal tTipo As String)
         Dim tTipoN As Integer

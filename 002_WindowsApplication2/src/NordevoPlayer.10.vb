@@ -425,7 +425,7 @@ Partial Public Class NordevoPlayer
             For i = 0 To 5
                 JukeBoxUltMusicas(i) = -1
             Next
-            For i = 0 To Erro - 1
+            For i = 0 To Erro
                 If Tags(i, 9) = "9" Or Tags(i, 9) = "10" Then
                     If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(i, 0)), "0000000") & ".mre") = True Then
                         JukeBox(JukeBoxN) = i
@@ -486,6 +486,7 @@ Partial Public Class NordevoPlayer
         VHNum = 0
         VHNumGrupo = 0
         VHBlocoNum = 0
+        VHChamadasNum = 0
         Dim LinhaAtual As Integer = 0
         Try
             Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
@@ -624,8 +625,8 @@ Partial Public Class NordevoPlayer
                         Case 3
                             If PegarDados(Rows(LV), D1, D2, D3, D4, D5, 1, D6, D7, D8) = True Then
                                 If Val(D1) > 0 Then
-                                    ' Call codes are appended at VHChamadasNum, which this method
-                                    ' does not reset.
+                                    ' Call codes are appended at VHChamadasNum, reset above with
+                                    ' the other counts.
                                     VHChamadas(VHChamadasNum) = Val(D1)
                                     VHChamadasNum = VHChamadasNum + 1
                                 End If

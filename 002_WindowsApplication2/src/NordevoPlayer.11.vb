@@ -431,7 +431,7 @@ Partial Public Class NordevoPlayer
         Dim OTime As libZPlay.TStreamTime
         If ModoRadio = 1 Then Me.Visible = False
         'Mudar para fora do if, para atualizar o horario
-        LabelData.Text = UCase(Format(Now, "dd/MM | hh:mm"))
+        LabelData.Text = UCase(Format(Now, "dd/MM | HH:mm"))
         If SEngine = 0 Then
             If EstadoPlayer = 2 Then
                 ' While a jingle or special message plays, the remaining-time label keeps its last

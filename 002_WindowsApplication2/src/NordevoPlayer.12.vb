@@ -397,7 +397,7 @@ Partial Public Class NordevoPlayer
             ' An empty APPPath is left empty, so paths such as APPPath & "VH\" in the Lancar
             ' methods become relative to the working directory.
             If APPPath <> "" Then
-                If Mid(APPPath, Len(APPPath) - 1, 1) <> "\" Then
+                If Mid(APPPath, Len(APPPath), 1) <> "\" Then
                     APPPath = APPPath & "\"
                 End If
                 ' The result of ChecarEnds replaces APPPath after the backslash step.

@@ -92,8 +92,8 @@ Partial Public Class NordevoPlayer
         ' how many candidates are excluded.
         While i < 5
             ok = True
-            ' Random.Next excludes its upper bound, so c ranges from 0 to JukeBoxN - 2.
-            c = rr.Next(0, JukeBoxN - 1)
+            ' Random.Next excludes its upper bound, so c ranges from 0 to JukeBoxN - 1.
+            c = rr.Next(0, JukeBoxN)
 
             For j = 0 To 6
                 If JukeBox(c) = JukeBoxUltMusicas(j) Then

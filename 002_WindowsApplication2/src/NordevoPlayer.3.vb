@@ -66,12 +66,14 @@ Partial Public Class NordevoPlayer
 
         TempoCross = 5000
 
-        ' AbrirConfig(1) is read again after the Config dialog closes, so settings the user saved
-        ' there are picked up. A second empty APPPath ends the program.
+        ' The dirplayer path and AbrirConfig(1) are read again after the Config dialog closes, so
+        ' the path and settings the user saved there are picked up. A second empty APPPath ends
+        ' the program.
         AbrirEndDirPlayer()
         AbrirConfig(1)
         If (APPPath = "") Then
             Config.ShowDialog()
+            AbrirEndDirPlayer()
             AbrirConfig(1)
             If (APPPath = "") Then
                 MsgBox("Um endereço para o Dirplayer não foi configurado. Por Favor, entre em contato com o suporte da Radio Nordevo no telefone (21) 5555-0100.")
@@ -121,6 +123,7 @@ Partial Public Class NordevoPlayer
                     End If
 
                     Config.ShowDialog()
+                    AbrirEndDirPlayer()
                     AbrirConfig(1)
 
                     If TentativasBanco = 0 Then

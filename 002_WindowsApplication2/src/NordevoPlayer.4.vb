@@ -246,11 +246,11 @@ Partial Public Class NordevoPlayer
         ' so 3000 gives 3. Each scheduled start is pulled earlier by this amount.
         TimeOff = TempoCross / 1000
 
-        ' The number of blocks is limited to the smaller of AntecipacaoXML and ProxMusicaNum. The
-        ' loop below runs from tPri up to that value inclusive.
+        ' The last block is the smaller of AntecipacaoXML and the last filled slot, ProxMusicaNum - 1.
+        ' The loop below runs from tPri up to that value inclusive.
         If ProxMusicaNum > AntecipacaoXML Then
             CanCalc = AntecipacaoXML
-        Else : CanCalc = ProxMusicaNum
+        Else : CanCalc = ProxMusicaNum - 1
         End If
 
         CamArq = EndXML & Format(CanalXML, "0000") & ".sdf"

@@ -13,7 +13,11 @@ Partial Public Class NordevoPlayer
 
     Private Sub BotaoFerramentas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotaoFerramentas.Click
         ' The button images are handled only by the mouse handlers below, not by this click.
-        FormSenha.Show()
+        ' Config opens only when FormSenha set OpSenha on the right password; shown modeless, it is
+        ' a new form, loaded afresh, each time.
+        OpSenha = False
+        FormSenha.ShowDialog()
+        If OpSenha = True Then Config.Show()
     End Sub
 
     Private Sub BotaoFerramentas_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BotaoFerramentas.MouseDown

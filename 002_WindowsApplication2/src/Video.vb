@@ -498,9 +498,10 @@ Public Class Video
             While NoSeq = False
                 VideoAtu2 = gerador.Next(0, NumVideos)
                 NoSeq = True
-                ' On a reshuffle, slot 0 may not repeat the previous order's last clip. With
-                ' NumVideos = 3 and an old order of 2, 0, 1, the new order cannot begin with 1.
-                If Arq2 = 0 And VideoAtu <> -1 Then If VideoAtu2 = OrdemTocar(NumVideos - 1) Then NoSeq = False
+                ' On a reshuffle, slot 0 may not repeat the previous order's last clip unless it is the
+                ' only one. With NumVideos = 3 and an old order of 2, 0, 1, the new order cannot begin
+                ' with 1.
+                If Arq2 = 0 And VideoAtu <> -1 And NumVideos > 1 Then If VideoAtu2 = OrdemTocar(NumVideos - 1) Then NoSeq = False
                 If NoSeq = True Then
                     For Item = 0 To Arq2 - 1
                         ' Setting Item past Arq2 - 1 ends the For loop early, a way of leaving
@@ -963,7 +964,7 @@ Public Class Video
                 For AtuVideo = VideoAtuEspS To VC1 - 1
                     OrdemTocarS(A) = AtuVideo
                     A += 1
-                    If A >= BlocoEspecialNVS Then VideoAtuEspS = AtuVideo : AtuVideo = VC1
+                    If A >= BlocoEspecialNVS Then VideoAtuEspS = (AtuVideo + 1) Mod VC1 : AtuVideo = VC1
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNVS Then AtuVideo = -1
                 Next
             Else

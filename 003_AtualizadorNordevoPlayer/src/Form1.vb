@@ -30,7 +30,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' This path must match the one ChecarPastaComum creates, because CopiarArquivo copies into
         ' it without creating folders.
-        PastaComum = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\TelteRel"
+        PastaComum = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\Radio Nordevo"
 
 
     End Sub
@@ -142,8 +142,8 @@ Public Class Form1
 
         ' Each file is copied only if the update package contains it. An absent file is skipped
         ' rather than treated as an error.
-        If System.IO.File.Exists(EndOrigem & "\telterelIE.exe") = True Then
-            If CopiarArquivo(EndOrigem, tEnd, "telterelIE.exe", 0) = 1 Then
+        If System.IO.File.Exists(EndOrigem & "\RadioNordevoIE.exe") = True Then
+            If CopiarArquivo(EndOrigem, tEnd, "RadioNordevoIE.exe", 0) = 1 Then
                 Exit Function
             End If
         End If
@@ -180,11 +180,11 @@ Public Class Form1
             End If
         End If
 
-        ' The database is copied only on a fresh folder, so an existing telterel.mdb in the
+        ' The database is copied only on a fresh folder, so an existing radioesfera.mdb in the
         ' installation is never overwritten.
-        If System.IO.File.Exists(tEnd & "\telterel.mdb") = False Then
-            If System.IO.File.Exists(EndOrigem & "\telterel.mdb") = True Then
-                If CopiarArquivo(EndOrigem, tEnd, "telterel.mdb", 0) = 1 Then
+        If System.IO.File.Exists(tEnd & "\radioesfera.mdb") = False Then
+            If System.IO.File.Exists(EndOrigem & "\radioesfera.mdb") = True Then
+                If CopiarArquivo(EndOrigem, tEnd, "radioesfera.mdb", 0) = 1 Then
                     Exit Function
                 End If
             End If
@@ -444,7 +444,7 @@ Public Class Form1
 
         ' The player and its companion processes are killed before copying, so their executables
         ' and data files are not in use when they are overwritten.
-        oProcessas = Process.GetProcessesByName("TelteRelIE")
+        oProcessas = Process.GetProcessesByName("RadioNordevoIE")
 
         For Each oProcessa In oProcessas
             oProcessa.Kill()
@@ -544,7 +544,7 @@ Public Class Form1
             Try
                 ' Window style 2 is AppWinStyle.MinimizedFocus, so the restarted player opens
                 ' minimized with focus.
-                Shell(EndProg & "esferaplayer.exe", 2)
+                Shell(EndProg & "Nordevo Player.exe", 2)
 
             Catch ex As Exception
                 MsgBox("Não foi possivel abrir o player novamente")
@@ -663,7 +663,7 @@ Public Class Form1
 
             Dim EndComum As String
 
-            EndComum = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\TelteRel"
+            EndComum = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\Radio Nordevo"
 
 
             If My.Computer.FileSystem.DirectoryExists(EndComum) = False Then

@@ -1,0 +1,53 @@
+''' <summary>
+''' Shared by the test projects: the folder the tests run from, the program's own My.Application.Info,
+''' and the modal windows (MsgBox, ShowDialog) that an action opens.
+''' </summary>
+Friend Module Janelas
+
+    ' The test assembly's own folder, which holds the built programs and their files, also when the
+    ' runner shadow-copies the assembly.
+    Function PastaDosTestes() As String
+        Return Path.GetDirectoryName(New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath)
+    End Function
+
+    ' Under the test runner My.Application.Info names another assembly's folder: it is pointed at the
+    ' program's own assembly, as when the program runs.
+    Sub ApontarInfo(app As ApplicationServices.ApplicationBase, programa As Assembly)
+        GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New ApplicationServices.AssemblyInfo(programa))
+    End Sub
+
+    ' Runs acao while a timer answers each modal window it opens, one at a time: a MsgBox is closed
+    ' and its text recorded; another form goes to responder, or without one is closed and its Name
+    ' recorded. Returns what was recorded, in order.
+    Function Dialogos(acao As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               ' A dialog the program leaves undisposed would be finalized at exit, when Mono's
+                               ' GDI+ is gone and its owner's layout throws.
+                               GC.SuppressFinalize(f)
+                               f.BeginInvoke(New MethodInvoker(Sub()
+                                                                   t.Start()
+                                                                   If f.GetType().Name = "MessageBoxForm" Then
+                                                                       textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                                                       f.Close()
+                                                                   ElseIf responder Is Nothing Then
+                                                                       textos.Add(f.Name)
+                                                                       f.Close()
+                                                                   Else
+                                                                       responder(f)
+                                                                   End If
+                                                               End Sub))
+                           End Sub
+        t.Start()
+        Try
+            acao()
+        Finally
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+End Module

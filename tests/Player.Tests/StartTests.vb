@@ -1,0 +1,145 @@
+''' <summary>
+''' The player's start-up (Form1_Load): the steps it runs behind the licence check on a laid-out
+''' installation, the licence check's refusals, the database backup it restores from and the
+''' registration data it asks for.
+''' </summary>
+Public Class StartTests
+
+    ' redb.rdb as the companion program leaves it: 33 lines per song, each character as its
+    ' 5-digit code.
+    Private Shared Sub GravarAcervo(arquivo As String, musicas As Integer)
+        Dim linhas As New List(Of String)
+        For m = 1 To musicas
+            Dim campos(32) As String
+            campos(0) = CStr(100 + m)
+            campos(1) = "Artista " & m
+            campos(3) = "Canção " & m
+            campos(18) = CStr(200 + m)
+            campos(19) = "Rápida;"
+            campos(25) = "Internacional"
+            For Each c In campos
+                linhas.Add(String.Concat(If(c, "").Select(Function(x) AscW(x).ToString("00000"))))
+            Next
+        Next
+        File.WriteAllLines(arquivo, linhas)
+    End Sub
+
+    <Fact> Public Sub Arranque_PassosAposALicenca()
+        Dim dirplayer = NovaInstalacao(New Dictionary(Of Integer, String) From {
+            {1, "Loja Centro"}, {4, "3000"}, {14, "30"}, {15, "2"}, {16, "-20"}, {32, "2"},
+            {37, "3"}})
+        ' The dirplayer line as typed with its closing separator, and a jingle folder.
+        Dim config = File.ReadAllLines(IniPath & "/config.ini")
+        config(2) = dirplayer
+        config(37) = dirplayer & "vinhetas"
+        File.WriteAllLines(IniPath & "/config.ini", config)
+        Directory.CreateDirectory(dirplayer & "vinhetas")
+        File.WriteAllText(dirplayer & "vinhetas/v1.mp3", "")
+        File.WriteAllText(dirplayer & "vinhetas/v2.wav", "")
+        Directory.CreateDirectory(dirplayer & "mre")
+        File.WriteAllText(dirplayer & "mre/0000101.mre", "")
+        File.WriteAllText(dirplayer & "mre/0000102.mre", "")
+        GravarAcervo(dirplayer & "redb.rdb", 5)
+        Liberar()
+        APPPath = ""
+        Dim p = Player()
+
+        p.AbrirEndDirPlayer()
+        Assert.Equal(dirplayer, APPPath)
+        p.AbrirConfig(1)
+        Assert.True(FazerBackUpBanco(0))
+        p.CarregarMusicas(0)
+        p.AplicarConfig()
+        p.CarregarVinhetas()
+        p.CarregarVinhetasNovo()
+        p.ChecarDwlMusicas()
+
+        Assert.True(File.Exists(dirplayer & "backupbanco/radioesfera.mdb"))
+        Dim tags = CType(GetType(NordevoPlayer).GetField("Tags", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(p), String(,))
+        Assert.Equal({"105", "Artista 5", "Canção 5", "205", "5"}, {tags(5, 0), tags(5, 1), tags(5, 3), tags(5, 18), tags(5, 33)})
+        Assert.Equal("", tags(6, 0))
+        Assert.Equal("Loja Centro", p.Label1.Text)
+        Assert.Equal(3000, TempoCross)
+        Assert.Equal(6, MRitmo(0, 10))
+        Assert.Equal(7, MRitmo(1, 12))
+        Assert.Equal(30 * 60 * 1000, p.Timer7.Interval)
+        Assert.Equal(-20, p.WMP.settings.balance)
+        Assert.Equal(2, NumVinhetas)
+        Assert.Equal(3, NVinheta)
+        Assert.True(p.Timer8.Enabled)
+        Assert.Equal("Esperando download. Por favor, aguarde. 2 músicas baixadas.", p.LabelDwl.Text)
+        p.Timer8.Enabled = False
+    End Sub
+
+    ' FormSerial answered with a wrong key, then closed.
+    Private Shared Sub ChaveErrada(f As Form)
+        Dim s = DirectCast(f, FormSerial)
+        If s.Serial1.Enabled Then s.Serial1.Text = "1234567"
+        s.Serial2.Text = "11111222223333344444"
+        s.Button1.PerformClick()
+        s.Close()
+    End Sub
+
+    <Fact> Public Sub ChecarAutenticacao_SemLicencaOuChaveErrada_Recusa()
+        NovaInstalacao()
+        AutSerial = ""
+        AutDataLimiteTemp = Nothing
+        Dim r = True
+        Dim textos = Dialogos(Sub() r = Player().ChecarAutenticaçao(), AddressOf ChaveErrada)
+        Assert.False(r)
+        Assert.Equal({"Autenticação inválida"}, textos)
+        Assert.False(File.Exists(IniPath & "/radioesfera.red"))
+
+        File.WriteAllLines(IniPath & "/radioesfera.red", {CriptografarStr("1234-567"), CriptografarStr("11111-22222-33333-44444")})
+        File.WriteAllText(IniPath & "/cad.ini", "Loja")
+        r = True
+        textos = Dialogos(Sub() r = Player().ChecarAutenticaçao(), AddressOf ChaveErrada)
+        Assert.False(r)
+        Assert.False(AutLiberado)
+        Assert.Equal(Enumerable.Repeat("Autenticação inválida", 3), textos)
+    End Sub
+
+    <Fact> Public Sub RecuperarBackupBanco_RestauraEGuardaOAtual()
+        Dim dirplayer = NovaInstalacao()
+        Dim banco = dirplayer & "radioesfera.mdb"
+        Dim original = File.ReadAllBytes(banco)
+        Assert.False(RecuperarBackupBanco(0))
+        Assert.True(FazerBackUpBanco(0))
+        File.WriteAllText(banco, "corrompido")
+        Assert.True(FazerBackUpBanco(0))
+        Assert.Equal(original, File.ReadAllBytes(dirplayer & "backupbanco/radioesfera.mdb"))
+
+        Assert.True(RecuperarBackupBanco(1))
+        Assert.Equal(original, File.ReadAllBytes(banco))
+        Assert.Equal("corrompido", File.ReadAllText(dirplayer & "backupbanco/radioesferaC.mdb"))
+        File.Delete(banco)
+        Assert.True(RecuperarBackupBanco(0))
+        Assert.Equal(original, File.ReadAllBytes(banco))
+    End Sub
+
+    <Fact> Public Sub ChecarCadastro_SemCadastro_AbreRegistrarDadosEGravaCadIni()
+        NovaInstalacao()
+        Assert.True(Player().ChecarCadastro())
+        Dim f = WindowsApplication2.My.MyProject.Forms.RegistrarDados
+        Assert.True(f.Visible)
+        f.Loja.Text = "Loja; Centro"
+        f.DDD1.Text = "21"
+        f.Tel1.Text = "55550100"
+        f.EMail.Text = "loja@example.com"
+        f.Endereco.Text = "Rua A, 1"
+        f.Bairro.Text = "Centro"
+        f.Cidade.Text = "Rio"
+        f.Estado.Text = "RJ"
+        Assert.Equal({"O Campo 'CEP' é obrigatório"}, Dialogos(Sub() f.Button1.PerformClick()))
+        Assert.False(File.Exists(IniPath & "/cad.ini"))
+
+        f.CEP.Text = "20000-000"
+        f.Button1.PerformClick()
+        Assert.False(f.Visible)
+        Dim cad = File.ReadAllText(IniPath & "/cad.ini")
+        Assert.StartsWith("Loja, Centro;;21;55550100;;;loja@example.com;;Rua A, 1;Centro;Rio;RJ;20000-000;", cad)
+        Assert.True(Player().ChecarCadastro())
+        Assert.Equal(cad & ";", FormCadastro)
+    End Sub
+
+End Class

@@ -461,9 +461,9 @@ Partial Public Class Config
     Sub EditImagemFundo()
         If ImagemPersonalizada.Text <> "" And System.IO.File.Exists(ImagemPersonalizada.Text) Then
 
-            ' GDI+ keeps the file open while an image loaded with Image.FromFile is in use, so
+            ' GDI+ keeps the file open while an image loaded from its stream is in use, so
             ' that file cannot be replaced or deleted meanwhile.
-            Skin.BackgroundImage = Image.FromFile(ImagemPersonalizada.Text)
+            Skin.BackgroundImage = Image.FromStream(IO.File.OpenRead(ImagemPersonalizada.Text))
         Else
             ' Names must match List1's item text exactly, including spaces and numbers as in "Azul
             ' 2" or "Verde Claro".

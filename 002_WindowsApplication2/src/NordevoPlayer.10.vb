@@ -161,7 +161,7 @@ Partial Public Class NordevoPlayer
             Try
                 ' When the jingle folder has no vinheta.jpg or the image cannot load, the built-in
                 ' _02 resource is shown instead.
-                HAlbum1.BackgroundImage = Image.FromFile(EndVinheta & "vinheta.jpg")
+                HAlbum1.BackgroundImage = Image.FromStream(IO.File.OpenRead(EndVinheta & "vinheta.jpg"))
             Catch ex As Exception
                 HAlbum1.BackgroundImage = My.Resources._02
             End Try
@@ -172,7 +172,7 @@ Partial Public Class NordevoPlayer
                 MusicaDuracao = 999
                 NomeArtista(0) = MusicaEspecial(1)
                 Try
-                    HAlbum1.BackgroundImage = Image.FromFile(EndVinheta & "vinheta.jpg")
+                    HAlbum1.BackgroundImage = Image.FromStream(IO.File.OpenRead(EndVinheta & "vinheta.jpg"))
                 Catch ex As Exception
                     HAlbum1.BackgroundImage = My.Resources._02
                 End Try
@@ -193,7 +193,7 @@ Partial Public Class NordevoPlayer
                     Try
                         ' The file name is the track code padded to seven digits, so code 123
                         ' gives alb\0000123.jpg.
-                        HAlbum1.BackgroundImage = Image.FromFile(APPPath & "alb\" & Format(MusicaTocando, "0000000") & ".jpg")
+                        HAlbum1.BackgroundImage = Image.FromStream(IO.File.OpenRead(APPPath & "alb\" & Format(MusicaTocando, "0000000") & ".jpg"))
                     Catch ex As Exception
                         HAlbum1.BackgroundImage = My.Resources._02
                     End Try

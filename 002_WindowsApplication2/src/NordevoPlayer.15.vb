@@ -328,10 +328,10 @@ Partial Public Class NordevoPlayer
         ' the program, then a built-in skin chosen by the name in tSkin. An unknown skin name
         ' leaves the current image in place.
         If Not (ImagemFundo = "") And System.IO.File.Exists(ImagemFundo) Then
-            Me.BackgroundImage = Image.FromFile(ImagemFundo)
+            Me.BackgroundImage = Image.FromStream(IO.File.OpenRead(ImagemFundo))
         Else
             If System.IO.File.Exists(APPPath & "BG.png") Then
-                Me.BackgroundImage = Image.FromFile(APPPath & "BG.png")
+                Me.BackgroundImage = Image.FromStream(IO.File.OpenRead(APPPath & "BG.png"))
             Else
                 Select Case tSkin
                     Case "Azul"
@@ -394,7 +394,7 @@ Partial Public Class NordevoPlayer
 
             If EspecialFundo = True Then
                 If EspecialFundoTipo = 0 Then
-                    Video.BackgroundImage = Image.FromFile(EspecialFundoEnd)
+                    Video.BackgroundImage = Image.FromStream(IO.File.OpenRead(EspecialFundoEnd))
                 End If
             End If
 

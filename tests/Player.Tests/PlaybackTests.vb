@@ -274,14 +274,19 @@ Public Class PlaybackTests
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>
-    Public Sub P10_MostraAtualAnteriorRelogioERestante(motor As Integer)
+    Public Sub P10_MostraAtualAnteriorCapaRelogioERestante(motor As Integer)
         Using f = Ligar(motor)
             Enfileirar(1, 1, 30)
             Assert.True(Ate(Function() Estado(f) = 2))
             Assert.Equal({"GUNS N' ROSES", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text})
             Enfileirar(2, 2, 20)
+            Directory.CreateDirectory(APPPath & "alb")
+            Using capa As New Bitmap(7, 5), arquivo = File.Create(APPPath & "alb\1000002.jpg")
+                capa.Save(arquivo, Imaging.ImageFormat.Jpeg)
+            End Using
             f.MusicaAvancar()
             Assert.Equal({"ARTISTA 2", "Musica 2", "GUNS N' ROSES", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text, f.LabelArtista2.Text, f.LabelMusica2.Text})
+            Assert.Equal(7, f.HAlbum1.BackgroundImage.Width)
             Assert.True(Ate(Function() f.LabelDur.Text <> "", 3))
             Assert.Matches("^-0:(19|20)$", f.LabelDur.Text)
             Assert.Contains(f.LabelData.Text, {Format(Now.AddSeconds(-2), "dd/MM | HH:mm"), Format(Now, "dd/MM | HH:mm")})

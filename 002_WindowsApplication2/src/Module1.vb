@@ -298,6 +298,12 @@ Module Module1
         End If
     End Function
 
+    ' Windows lists a folder's files sorted by name, and the queue and the "in order" modes take them
+    ' so; Mono lists them as the file system keeps them, so the lists are sorted with this.
+    Public Function OrdemDoNome(ByVal a As IO.FileInfo, ByVal b As IO.FileInfo) As Integer
+        Return String.Compare(a.Name, b.Name, StringComparison.OrdinalIgnoreCase)
+    End Function
+
     Public Function GetExtensao(ByVal tArq As String) As String
         Dim ret As String = ""
         Try

@@ -531,6 +531,7 @@ Partial Public Class NordevoPlayer
         If EfeitoMudandoRitmo Then
             Dim TInfoLista As New IO.DirectoryInfo(APPPath & "list")
             Dim TarqsLista() As IO.FileInfo = TInfoLista.GetFiles("*.lre")
+            Array.Sort(TarqsLista, AddressOf OrdemDoNome)
             If TarqsLista.Length > 0 Then
                 Dim vNumero As Integer = CInt(Val(Mid(TarqsLista(0).Name, 16, 3)))
                 If vNumero = GetRitmoFinal(BRitmo.Value) Then

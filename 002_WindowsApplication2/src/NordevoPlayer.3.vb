@@ -460,6 +460,7 @@ OKBanco:
         Dim VinhetaFixa(100) As String
         Dim DirInfo As New DirectoryInfo(EndVinheta)
         Dim FilesArray As FileInfo() = DirInfo.GetFiles("*.*") 'Pegando os arquivos de audio do diretório
+        Array.Sort(FilesArray, AddressOf OrdemDoNome)
 
         Dim TotalVinhetas As Integer = 0
         Dim VinhetaAtual As Integer = 0

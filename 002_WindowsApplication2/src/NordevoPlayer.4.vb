@@ -135,7 +135,7 @@ Partial Public Class NordevoPlayer
     ''' <summary>
     ''' Rebuilds the upcoming-songs arrays, but only when ModoRadio is 1; in any other mode it does
     ''' nothing. Slot 0 is the current song. After it comes one slot per .lre file in the list
-    ''' folder, in the order GetFiles returns them. The method then refreshes the ListaMusicas
+    ''' folder, in name order. The method then refreshes the ListaMusicas
     ''' window, writes the schedule file through GerarXML and increments EventoAtu. tPri is passed
     ''' on unchanged: 1 starts the schedule at the next song, 0 includes the current one.
     ''' </summary>
@@ -152,6 +152,7 @@ Partial Public Class NordevoPlayer
             ' separator.
             dInfo = New DirectoryInfo(APPPath & "list")
             DirFiles = dInfo.GetFiles("*.lre")
+            Array.Sort(DirFiles, AddressOf OrdemDoNome)
 
             Dim cont As Integer
             Dim Posi As Integer

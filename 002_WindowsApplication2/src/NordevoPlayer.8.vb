@@ -166,9 +166,10 @@ Partial Public Class NordevoPlayer
         If EstadoPlayer = 9 Then Return 0
 
         ' Each pending song is a *.lre file in the list folder whose name carries its data;
-        ' MArq(0), the first entry GetFiles returns, is always the one taken.
+        ' MArq(0), the first by name, is always the one taken.
         Dim Dir As New IO.DirectoryInfo(APPPath & "list")
         MArq = Dir.GetFiles("*.lre")
+        Array.Sort(MArq, AddressOf OrdemDoNome)
 
 
         Dim Esperar As Integer

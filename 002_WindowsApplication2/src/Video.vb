@@ -24,7 +24,7 @@ Public Class Video
     ''' </summary>
     Dim OrdemTocar(100) As Integer
     ''' <summary>
-    ''' Every video file found in the special folder, in GetFiles order and counted by NumVideosEsp;
+    ''' Every video file found in the special folder, in name order and counted by NumVideosEsp;
     ''' EntrarModoEspecial sorts them into groups by file-name prefix.
     ''' </summary>
     Dim EndVideoEsp(200) As String
@@ -178,6 +178,7 @@ Public Class Video
         Dim Diretorio, Arquivos, Consulta, Item As Integer
         Dim qDir As New System.IO.DirectoryInfo(EndBlocoFundo)
         Dim fiArr As System.IO.FileInfo() = qDir.GetFiles("*.*")
+        Array.Sort(fiArr, AddressOf OrdemDoNome)
         Dim fri As System.IO.FileInfo
         Arquivos = 0
         ' A folder with no files leaves NumVideos and EstadoVideo as they were, so Timer1_Tick has
@@ -231,6 +232,7 @@ Public Class Video
         Dim EForn(100) As String
         Dim qDir As New System.IO.DirectoryInfo(tEnd)
         Dim fiArr As System.IO.FileInfo() = qDir.GetFiles("*.*")
+        Array.Sort(fiArr, AddressOf OrdemDoNome)
         Dim fri As System.IO.FileInfo
         Arquivos = 0
         ' A folder with no files skips the copy, leaving the target array and its count as they
@@ -286,6 +288,7 @@ Public Class Video
         Dim EForn(100) As String
         Dim qDir As New System.IO.DirectoryInfo(tEnd)
         Dim fiArr As System.IO.FileInfo() = qDir.GetFiles("*.*")
+        Array.Sort(fiArr, AddressOf OrdemDoNome)
         Dim fri As System.IO.FileInfo
         Arquivos = 0
         If fiArr.Length > 0 Then             'Se o Length for maior que 0 no diretório foram localizados arquivos de vídeo
@@ -317,6 +320,7 @@ Public Class Video
         Dim EForn(100) As String
         Dim qDir As New System.IO.DirectoryInfo(tEnd)
         Dim fiArr As System.IO.FileInfo() = qDir.GetFiles("*.*")
+        Array.Sort(fiArr, AddressOf OrdemDoNome)
         Dim fri As System.IO.FileInfo
         Arquivos = 0
         If fiArr.Length > 0 Then             'Se o Length for maior que 0 no diretório foram localizados arquivos de vídeo
@@ -349,6 +353,7 @@ Public Class Video
         Dim Diretorio, Arquivos, Consulta, Item As Integer
         Dim qDir As New System.IO.DirectoryInfo(EndBlocoEspecial)
         Dim fiArr As System.IO.FileInfo() = qDir.GetFiles("*.*")
+        Array.Sort(fiArr, AddressOf OrdemDoNome)
         Dim fri As System.IO.FileInfo
         Arquivos = 0
         If fiArr.Length > 0 Then             'Se o Length for maior que 0 no diretório foram localizados arquivos de vídeo
@@ -989,7 +994,7 @@ Public Class Video
             Next
             VC1 = 0
             For A = 0 To NumVideosEsp - 1
-                ' The INICIO and FIM groups have no limit and keep GetFiles order.
+                ' The INICIO and FIM groups have no limit and keep name order.
                 If UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 3)) = "FIM" Then EndVideoEsp2(VC) = EndVideoEsp(A) : VC += 1
             Next
             ' The new block starts at slot 0.

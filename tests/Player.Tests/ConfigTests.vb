@@ -121,7 +121,7 @@ Public Class ConfigTests
             If v.WMPVideo.playState = WMPLib.WMPPlayState.wmppsPlaying AndAlso (tocados.Count = 0 OrElse tocados.Last() <> u) Then tocados.Add(u)
         Loop
         Dim i = tocados.IndexOf("INICIO.mp4@" & vol)
-        Assert.Equal(Directory.GetFiles(raiz & "/fundo").Select(Function(a) Path.GetFileName(a) & "@0"), tocados.Take(2)) ' folder order
+        Assert.Equal({"a.mp4@0", "b.mp4@0"}, tocados.Take(2)) ' name order
         Assert.Equal({"INICIO", "COMERCIALINI1", "clipe1", "COMERCIALFIM1", "FIM"}.Select(Function(n) n & ".mp4@" & vol), tocados.Skip(i).Take(5))
         Assert.Contains(tocados(i + 5), {"a.mp4@0", "b.mp4@0"})
         Assert.Equal(0, ModoEspecial)

@@ -33,8 +33,8 @@ Public Class ControleTests
         Fila(dir, 101, 102, 103, 104, 105, 106, 107)
         Player().MusicaTocar()
         Evento(Player(), "Timer3_Tick")
-        ' Songs now playing and to come, in the order the player takes them from list\.
-        Dim musicas = New DirectoryInfo(dir & "list").GetFiles("*.lre").Select(Function(f) CInt(f.Name.Substring(7, 7)) - 100).ToList()
+        ' Songs now playing and to come, in the order the player takes them from list\: by name.
+        Dim musicas = New DirectoryInfo(dir & "list").GetFiles("*.lre").OrderBy(Function(f) f.Name).Select(Function(f) CInt(f.Name.Substring(7, 7)) - 100).ToList()
         musicas.Insert(0, 28 - musicas.Sum())
         Dim lista = WindowsApplication2.My.MyProject.Forms.ListaMusicas
         Assert.Equal($"ARTISTA {musicas(0)} - Musica {musicas(0)}", lista.Label1.Text)

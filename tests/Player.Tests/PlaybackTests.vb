@@ -167,6 +167,19 @@ Public Class PlaybackTests
         End Using
     End Sub
 
+    ' The queue is taken in name order, as Windows lists the folder, whatever order the files came in.
+    <Fact>
+    Public Sub P5_FilaSegueAOrdemDosNomes()
+        Using f = Ligar(2)
+            For n = 5 To 1 Step -1
+                Enfileirar(n, n, 30)
+            Next
+            Assert.True(Ate(Function() Estado(f) = 2))
+            f.MusicaAvancar()
+            Assert.Equal({"0|1000001", "0|1000002"}, Logs().Where(Function(l) l.StartsWith("0|")))
+        End Using
+    End Sub
+
     <Theory, InlineData(1), InlineData(2)>
     Public Sub P6_PausaRetomaAvancaEPula(motor As Integer)
         Using f = Ligar(motor, New Dictionary(Of Integer, String) From {{42, "10"}})

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Shared by the test projects: the folder the tests run from, the program's own My.Application.Info,
-''' and the modal windows (MsgBox, ShowDialog) that an action opens.
+''' an object's private fields and event handlers, and the modal windows (MsgBox, ShowDialog) that an
+''' action opens.
 ''' </summary>
 Friend Module Janelas
 
@@ -14,6 +15,20 @@ Friend Module Janelas
     ' program's own assembly, as when the program runs.
     Sub ApontarInfo(app As ApplicationServices.ApplicationBase, programa As Assembly)
         GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New ApplicationServices.AssemblyInfo(programa))
+    End Sub
+
+    ' Reads or sets one of an object's private fields.
+    Function Ler(o As Object, nome As String) As Object
+        Return o.GetType().GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    Sub Gravar(o As Object, nome As String, valor As Object)
+        o.GetType().GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(o, valor)
+    End Sub
+
+    ' Runs one of a form's private event handlers as its control (a click, a timer's tick) would.
+    Sub Evento(f As Object, nome As String, Optional e As EventArgs = Nothing)
+        f.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
     End Sub
 
     ' Runs acao while a timer answers each modal window it opens, one at a time: a MsgBox is closed
@@ -32,7 +47,7 @@ Friend Module Janelas
                                f.BeginInvoke(New MethodInvoker(Sub()
                                                                    t.Start()
                                                                    If f.GetType().Name = "MessageBoxForm" Then
-                                                                       textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                                                       textos.Add(CStr(Ler(f, "msgbox_text")))
                                                                        f.Close()
                                                                    ElseIf responder Is Nothing Then
                                                                        textos.Add(f.Name)

@@ -66,11 +66,11 @@ Public Class AtualizarTests
     ' Opens a fresh dialog as the player does; returns the message it shows in Label2, closing it
     ' then, or Nothing when it closes by itself.
     Private Function Abrir(tipo As Integer) As String
-        WindowsApplication2.My.MyProject.Forms.Atualizar = Nothing
+        Formas.Atualizar = Nothing
         OpConcluido = False
         OpTipoAtu = tipo
         Dim aviso As String = Nothing
-        Dialogos(Sub() WindowsApplication2.My.MyProject.Forms.Atualizar.ShowDialog(),
+        Dialogos(Sub() Formas.Atualizar.ShowDialog(),
                  Sub(f)
                      aviso = CType(f, Atualizar).Label2.Text
                      If aviso <> "" Then f.Close() Else aviso = Nothing

@@ -19,16 +19,6 @@ Public Class ConfigTests
         File.WriteAllBytes(arquivo, b.ToArray())
     End Sub
 
-    Private Shared ReadOnly Property Formas As WindowsApplication2.My.MyProject.MyForms = WindowsApplication2.My.MyProject.Forms
-
-    Private Shared Sub Clicar(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Campo(o As Object, nome As String) As Object
-        Return o.GetType().GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
-    End Function
-
     <Fact> Public Sub P18_FerramentasSoComASenhaAbreConfig_QueSalvaOQueOPlayerLe()
         NovaInstalacao()
         Liberar()
@@ -40,16 +30,16 @@ Public Class ConfigTests
                           s.Text1.Text = senha : s.Button1.PerformClick()
                           If s.Visible Then s.Button2.PerformClick()
                       End Sub
-        Assert.Equal({"Senha Inválida"}, Dialogos(Sub() Clicar(Player().BotaoFerramentas), digitar))
+        Assert.Equal({"Senha Inválida"}, Dialogos(Sub() Evento(Player(), "BotaoFerramentas_Click"), digitar))
         Assert.Empty(Application.OpenForms.OfType(Of Config)())
         senha = "readmin1234"
-        Assert.Empty(Dialogos(Sub() Clicar(Player().BotaoFerramentas), digitar))
+        Assert.Empty(Dialogos(Sub() Evento(Player(), "BotaoFerramentas_Click"), digitar))
         Dim c = Application.OpenForms.OfType(Of Config)().Single()
         Dim fundo = c.Skin.BackgroundImage
         c.List1.SelectedItem = "Roxo"
         Assert.NotSame(fundo, c.Skin.BackgroundImage) ' the skin list previews its background
-        Assert.Equal({"FormSerial"}, Dialogos(Sub() Clicar(c.Button3))) ' Renovar
-        Clicar(c.Button4)
+        Assert.Equal({"FormSerial"}, Dialogos(Sub() Evento(c, "Button3_Click"))) ' Renovar
+        Evento(c, "Button4_Click")
         Formas.ConfigPosVideo.VideoX.Value = 55 : Formas.ConfigPosVideo.VideoW.Value = 410
         Assert.Equal({55, 410}, {Formas.Video.Left, Formas.Video.Width})
         Formas.ConfigPosVideo.Close()
@@ -143,7 +133,7 @@ Public Class ConfigTests
             v.CarregarVideosEspecial()
             Dim bloco = Function()
                             v.EntrarModoEspecial()
-                            Return DirectCast(Campo(v, "EndVideoEsp2"), String()).Take(CInt(Campo(v, "NumVideosEsp2"))).Select(Function(a) Path.GetFileNameWithoutExtension(a)).ToArray()
+                            Return DirectCast(Ler(v, "EndVideoEsp2"), String()).Take(CInt(Ler(v, "NumVideosEsp2"))).Select(Function(a) Path.GetFileNameWithoutExtension(a)).ToArray()
                         End Function
             Dim b1 = bloco(), b2 = bloco()
             ' INICIO, one COMERCIALINI, two clips, one COMERCIALFIM, FIM; each limited group goes on where the last block stopped.

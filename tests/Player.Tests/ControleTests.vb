@@ -9,16 +9,16 @@ Public Class ControleTests
 
     <Fact> Public Sub Controle_ExecutaCadaComandoEApagaOArquivo()
         Dim dir = Preparar(New Dictionary(Of Integer, String) From {{4, "3000"}})
-        Fila(dir, 101)
+        Enfileirar(101, 1)
         Player().MusicaTocar()
-        Fila(dir, 102)
+        Enfileirar(102, 2)
         For Each comando In {"aprovado", "negado", "avancar", "play", "ritmo" & vbCrLf & "0,7", "volume" & vbCrLf & "0,3"}
             File.WriteAllText(dir & "controle\remoto.cre", comando & vbCrLf)
             Evento(Player(), "Timer10_Tick")
             Assert.False(File.Exists(dir & "controle\remoto.cre"), comando)
         Next
         ' Played 101, approved, quarantined, skipped to 102 (played), then paused.
-        Assert.Equal({"0:101", "4:101", "5:101", "3:101", "0:102", "1:102"}, Logs())
+        Assert.Equal({"0|101", "4|101", "5|101", "3|101", "0|102", "1|102"}, Logs())
         Assert.Equal(70, Player().BRitmo.Value)
         Assert.True(Player().Timer2.Enabled)
         Assert.Equal(30, Player().BVolume.Value)
@@ -30,13 +30,13 @@ Public Class ControleTests
         Directory.CreateDirectory(xml)
         ' Line 28 asks for more songs ahead than the queue holds: the file stops at the queue's end.
         Dim dir = Preparar(New Dictionary(Of Integer, String) From {{4, "3000"}, {26, "1"}, {27, xml}, {28, "10"}, {29, "7"}})
-        Fila(dir, 101, 102, 103, 104, 105, 106, 107)
+        For i = 1 To 7 : Enfileirar(100 + i, i) : Next
         Player().MusicaTocar()
         Evento(Player(), "Timer3_Tick")
         ' Songs now playing and to come, in the order the player takes them from list\: by name.
         Dim musicas = New DirectoryInfo(dir & "list").GetFiles("*.lre").OrderBy(Function(f) f.Name).Select(Function(f) CInt(f.Name.Substring(7, 7)) - 100).ToList()
         musicas.Insert(0, 28 - musicas.Sum())
-        Dim lista = WindowsApplication2.My.MyProject.Forms.ListaMusicas
+        Dim lista = Formas.ListaMusicas
         Assert.Equal($"ARTISTA {musicas(0)} - Musica {musicas(0)}", lista.Label1.Text)
         Assert.Equal(musicas.Skip(1).Select(Function(m) $"ARTISTA {m} - Musica {m} - {100 + m}"), lista.ListMusicas.Items.Cast(Of String)())
         Assert.StartsWith("-2:", lista.Label2.Text)
@@ -53,7 +53,7 @@ Public Class ControleTests
     <Fact> Public Sub Jukebox_GravaARecenteECincoSugestoes()
         ' Exactly 20 songs of category 9, all downloaded: the least that makes a jukebox.
         Dim dir = Preparar(New Dictionary(Of Integer, String) From {{53, "1"}}, 20, "9", 20)
-        Fila(dir, 101)
+        Enfileirar(101, 1)
         Player().MusicaTocar()
         Dim campos = File.ReadAllText(dir & "jukebox.rer").Split(";"c)
         Assert.Equal(37, campos.Length)
@@ -73,27 +73,27 @@ Public Class ControleTests
     <Fact> Public Sub ModoQualidade_ListasContagensDuploCliqueEBotoes()
         Dim dir = Preparar(New Dictionary(Of Integer, String) From {{4, "3000"}, {43, "1"}}, 6, "", 4)
         For Each log In {"4:101", "4:101", "5:102", "0:103", "0:103", "0:103"}
-            Definir("MusicaTocando", CLng(log.Substring(2)))
+            Gravar(Player(), "MusicaTocando", CLng(log.Substring(2)))
             Player().SalvarLog(CInt(log.Substring(0, 1)))
         Next
         Player().AplicarConfig()
-        Dim q = WindowsApplication2.My.MyProject.Forms.ModoQualidade
+        Dim q = Formas.ModoQualidade
         Evento(q, "Button6_Click")
         Assert.True(q.Visible)
         Assert.Equal({"Prontas (4)", "Baixando (2)"}, {q.TControl.TabPages(0).Text, q.TControl.TabPages(1).Text})
         Assert.Equal({"Artista 5 - Musica 5", "Artista 6 - Musica 6"}, q.ListMusicas2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
         Dim linha = Function(i As Integer) String.Join("/", q.ListMusicas.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(s) s.Text)) & " " & q.ListMusicas.Items(i).ForeColor.Name
         Assert.Equal({"Artista 1 - Musica 1/2/0/0 LightGreen", "Artista 2 - Musica 2/0/1/0 Red", "Artista 3 - Musica 3/0/0/3 Blue", "Artista 4 - Musica 4/0/0/0 White"}, Enumerable.Range(0, 4).Select(linha))
-        Fila(dir, 104)
+        Enfileirar(104, 4)
         Player().MusicaTocar()
         Assert.Equal("Artista 4 - Musica 4/0/0/1 Blue", linha(3))
         ' Double-click: row 3 (song 103) plays next, in place of the queue.
-        Fila(dir, 105)
+        Enfileirar(105, 5)
         q.ListMusicas.Items(2).Selected = True
         Evento(q, "ListMusicas_DoubleClick")
-        Assert.Equal(103L, Ler("MusicaTocando"))
+        Assert.Equal(103L, Ler(Player(), "MusicaTocando"))
         Assert.True(File.Exists(dir & "temp\0_2.mrt"))
-        Assert.True(File.Exists(dir & "list\000105_0000105_005.lre"))
+        Assert.True(File.Exists(dir & "list\000105_0000105_050.lre"))
         Assert.Equal("Artista 3 - Musica 3/0/0/4 Blue", linha(2))
         Evento(q, "Button3_Click")
         Assert.Equal("Artista 3 - Musica 3/1/0/4 LightGreen", linha(2))
@@ -106,27 +106,27 @@ Public Class ControleTests
 
     <Fact> Public Sub DJ_DuploCliqueTrocaODirplayerERecarregaOAcervo()
         Dim outro = NovaInstalacao()
-        Acervo(outro, 5, "", "DJ")
-        Dim dir = Preparar(Nothing)
+        Acervo(outro, 5, artista:="DJ")
+        Dim dir = Preparar()
         File.WriteAllText(IniPath & "/listdj.red", outro.TrimEnd("\"c) & vbCrLf)
         Player().AbrirDJ()
-        Dim dj = WindowsApplication2.My.MyProject.Forms.DJ
+        Dim dj = Formas.DJ
         Assert.Equal(dir, dj.LabelDJ.Text)
         dj.ListDJ.SelectedIndex = 0
         Evento(dj, "ListDJ_DoubleClick")
         Assert.Equal(outro, APPPath)
-        Assert.Equal("DJ 1", CType(Ler("Tags"), String(,))(1, 1))
+        Assert.Equal("DJ 1", CType(Ler(Player(), "Tags"), String(,))(1, 1))
         Assert.True(File.Exists(outro & "ritmo.rer"))
     End Sub
 
     <Fact> Public Sub Debug_JanelaMostraOEstadoDoPlayer()
-        Dim dir = Preparar(Nothing)
+        Dim dir = Preparar()
         File.WriteAllText(dir & "debug.red", "")
         Player().AplicarConfig()
-        Fila(dir, 101)
+        Enfileirar(101, 1)
         Player().MusicaTocar()
         Evento(Player(), "Timer1_Tick")
-        Dim d = WindowsApplication2.My.MyProject.Forms.FormDebug
+        Dim d = Formas.FormDebug
         Assert.True(d.Visible)
         Assert.Contains(" - NumArquivos: 1 ", d.Label4.Text)
         Assert.Equal("IniPath: " & IniPath, d.Label5.Text)
@@ -138,8 +138,8 @@ Public Class ControleTests
         Liberar()
         EnvioLogsAuto = 0
         Dim jalta = WindowsApplication2.My.MyProject.Application.Info.DirectoryPath & "/JaltaVio.exe"
-        Marcador(dir & "RadioNordevoIE.exe", dir & "ie")
-        Marcador(jalta, dir & "jalta")
+        Executavel(dir & "RadioNordevoIE.exe", "touch '" & dir.Replace("\"c, "/"c) & "ie'")
+        Executavel(jalta, "touch '" & dir.Replace("\"c, "/"c) & "jalta'")
         Try
             Evento(Player(), "Timer9_Tick")
         Finally
@@ -151,87 +151,6 @@ Public Class ControleTests
     ' The modes these tests turn on are module globals: off again for the tests that follow.
     Public Sub Dispose() Implements IDisposable.Dispose
         ModoRadio = 0 : CModoQualidade = 0 : CModoQualidadeAtivo = 0 : ModoJukebox = 0 : ModoDebug = False
-    End Sub
-
-    ' A new installation with the given config.ini lines and a catalogue (see Acervo), of which
-    ' the first prontas songs are downloaded (mre\NNNNNNN.mre); settings read as AbrirConfig reads
-    ' them, catalogue loaded, and the player stopped with no jingle or special pending.
-    Private Function Preparar(linhas As Dictionary(Of Integer, String), Optional musicas As Integer = 8, Optional categoria As String = "", Optional prontas As Integer = 0) As String
-        Dim dir = NovaInstalacao(linhas)
-        Liberar()
-        Acervo(dir, musicas, categoria)
-        For Each pasta In {"list", "temp", "controle", "mre"}
-            Directory.CreateDirectory(dir & pasta)
-        Next
-        For i = 1 To prontas
-            File.WriteAllText(dir & "mre\" & Format(100 + i, "0000000") & ".mre", "")
-        Next
-        Player().AbrirConfig(1)
-        Player().CarregarMusicas(0)
-        TocandoEspecial = False : TocandoEmergencia = 0 : NumEspecial = 0 : IrModoEspecial = False : ModoEspecial = 0
-        NumVinhetaFixa = 0 : PosVinhetaFixa = 0 : FazerVinheta = False
-        Definir("EstadoPlayer", 0) : Definir("CanalAtual", 0)
-        For Each efeito In {"EfeitoFade", "EfeitoAvançar", "EfeitoCross", "EfeitoMudandoRitmo"}
-            Definir(efeito, False)
-        Next
-        Return dir
-    End Function
-
-    ' The catalogue redb.rdb as CarregarMusicas reads it: 33 lines a song, each encoded with the
-    ' player's CriptografarStr. Song i: code 100 + i, artist "<artista> i", title "Musica i",
-    ' category (column 9) and duration 100 + i seconds (column 18).
-    Private Sub Acervo(pasta As String, musicas As Integer, categoria As String, Optional artista As String = "Artista")
-        Dim linhas As New List(Of String)
-        For i = 1 To musicas
-            Dim col(32) As String
-            col(0) = 100 + i : col(1) = artista & " " & i : col(3) = "Musica " & i : col(9) = categoria : col(18) = 100 + i
-            linhas.AddRange(col.Select(Function(c) CriptografarStr(c)))
-        Next
-        File.WriteAllLines(pasta & "redb.rdb", linhas)
-    End Sub
-
-    ' Queues songs as the download helper leaves them: list\NNNNNN_<code>_005.lre and the audio,
-    ' temp\NNNNNN.mrt, a 130-second WAV.
-    Private Sub Fila(pasta As String, ParamArray codigos() As Integer)
-        For Each c In codigos
-            File.WriteAllText(pasta & "list\" & Format(c, "000000") & "_" & Format(c, "0000000") & "_005.lre", "")
-            Using w As New NAudio.Wave.WaveFileWriter(pasta & "temp\" & Format(c, "000000") & ".mrt", New NAudio.Wave.WaveFormat(1000, 8, 1))
-                w.Write(New Byte(129999) {}, 0, 130000)
-            End Using
-        Next
-    End Sub
-
-    ' An executable that only creates the file marca, to see that it was started.
-    Private Sub Marcador(exe As String, marca As String)
-        File.WriteAllText(exe, "#!/bin/sh" & vbLf & "touch '" & marca.Replace("\"c, "/"c) & "'" & vbLf)
-        Process.Start("chmod", "+x """ & exe.Replace("\"c, "/"c) & """").WaitForExit()
-    End Sub
-
-    ' Tipo:Musica of each Logs row, in order, read through the player's database classes.
-    Private Function Logs() As String()
-        Dim a = GetType(NordevoPlayer).Assembly
-        Dim cn As Object = Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbConnection"), "Data Source=" & APPPath & "radioesfera.mdb")
-        cn.Open()
-        Dim r As Object = Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbCommand"), "Select Tipo, Musica from Logs order by Codigo", cn).ExecuteReader()
-        Dim linhas As New List(Of String)
-        While r.Read()
-            linhas.Add(r.GetValue(0) & ":" & r.GetValue(1))
-        End While
-        cn.Close()
-        Return linhas.ToArray()
-    End Function
-
-    Private Shared Sub Definir(campo As String, valor As Object)
-        GetType(NordevoPlayer).GetField(campo, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Player(), valor)
-    End Sub
-
-    Private Shared Function Ler(campo As String) As Object
-        Return GetType(NordevoPlayer).GetField(campo, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Player())
-    End Function
-
-    ' Runs a form's private event handler, as a click or a timer tick does.
-    Private Shared Sub Evento(alvo As Object, metodo As String)
-        alvo.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(alvo, {Nothing, EventArgs.Empty})
     End Sub
 
 End Class

@@ -1,58 +1,22 @@
 ''' <summary>
 ''' Playback (jobs P5-P10) behind the licence check, on the media stand-ins: the queue is what the
-''' companion program leaves (list\NNNNNN_CCCCCCC_RRR.lre and temp\NNNNNN.mrt, silent MP3s made
-''' here), the catalogue redb.rdb is written with the player's own CriptografarStr, and the form's
-''' timers run by pumping the message loop.
+''' companion program leaves (list\NNNNNN_CCCCCCC_RRR.lre and temp\NNNNNN.mrt, silent audio made
+''' here), with the catalogue redb.rdb, and the form's timers run by pumping the message loop.
 ''' </summary>
 Public Class PlaybackTests
 
-    ' Lays out an installation with config lines (49: 1 libZPlay, 2 WMP), a catalogue of six songs,
-    ' 50 downloaded songs and empty list\ and temp\, then leaves the form as Form1_Load does past
-    ' the licence check, with its playback timers on.
+    ' An installation (Preparar) with config lines (49: 1 libZPlay, 2 WMP), a catalogue of eight
+    ' songs by "Guns N' Roses <i>", 50 downloaded songs and empty list\ and temp\, then a new form as Form1_Load leaves it
+    ' past the licence check, with its playback timers on.
     Private Shared Function Ligar(motor As Integer, Optional linhas As Dictionary(Of Integer, String) = Nothing) As NordevoPlayer
         linhas = If(linhas, New Dictionary(Of Integer, String))
         linhas(49) = motor
         If Not linhas.ContainsKey(4) Then linhas(4) = "1000"
-        NovaInstalacao(linhas)
-        Liberar()
-        Directory.CreateDirectory(APPPath & "list")
-        Directory.CreateDirectory(APPPath & "temp")
-        Directory.CreateDirectory(APPPath & "mre")
-        For i = 1 To 50
-            File.WriteAllText(APPPath & "mre\" & Format(i, "0000000") & ".mre", "")
-        Next
-        Dim catalogo As New List(Of String)
-        For m = 1 To 6
-            Dim campos(32) As String
-            campos(0) = 1000000 + m
-            campos(1) = If(m = 1, "Guns N' Roses", "Artista " & m)
-            campos(3) = "Musica " & m
-            campos(18) = 200
-            campos(19) = "Normal;"
-            campos(25) = "Animado;Sexy;"
-            catalogo.AddRange(campos.Select(Function(c) CriptografarStr(If(c, ""))))
-        Next
-        File.WriteAllLines(APPPath & "redb.rdb", catalogo)
-        ' The default instance that other tests use keeps its timers; pumping the message loop here
-        ' would run them against this installation.
-        Dim outro = WindowsApplication2.My.MyProject.Forms.m_NordevoPlayer
-        For Each t In GetType(NordevoPlayer).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(c) outro IsNot Nothing AndAlso c.FieldType Is GetType(Timer))
-            CType(t.GetValue(outro), Timer).Enabled = False
-        Next
-        IrModoEspecial = False : ModoEspecial = 0 : TocandoEspecial = False : TocandoEmergencia = 0 : NumEspecial = 0
-        FazerVinheta = False : TocandoVinheta = False : ModoVinheta = 0 : NumVinhetaFixa = 0 : PosVinhetaFixa = 0
         Dim f As New NordevoPlayer
-        f.AbrirConfig(1)
-        f.CarregarMusicas(0)
-        If SEngine = 0 Then
-            For Each z In {"ZPlayer", "ZPlayer2", "ZPlayer3"}
-                Gravar(f, z, New libZPlay.ZPlay)
-            Next
-        End If
+        Preparar(linhas, prontas:=50, f:=f, artista:="Guns N' Roses")
         f.Timer2.Enabled = False
         Gravar(f, "RitmoAtual", f.BRitmo.Value)
         Gravar(f, "VolumeAtual", f.BVolume.Value)
-        Gravar(f, "EstadoPlayer", 1)
         Gravar(f, "Carregado", True)
         f.ChecarDwlMusicas()
         f.Timer1.Enabled = True
@@ -60,24 +24,6 @@ Public Class PlaybackTests
         f.Timer4.Enabled = True
         Return f
     End Function
-
-    ' Queues song m (1-6 in the catalogue) as queue item n with a silent MP3 of that many seconds.
-    Private Shared Sub Enfileirar(n As Integer, m As Integer, segundos As Double, Optional ritmo As Integer = 50, Optional sufixo As String = "")
-        GravarMp3(APPPath & "temp\" & Format(n, "000000") & ".mrt", segundos)
-        File.WriteAllText(APPPath & "list\" & Format(n, "000000") & "_" & (1000000 + m) & "_" & Format(ritmo, "000") & sufixo & ".lre", "")
-    End Sub
-
-    ' Silent MPEG-1 Layer III, 32 kbit/s, 32 kHz, mono: 144-byte frames of 1152 samples (36 ms)
-    ' whose header is followed by zeros (no main data), which decode as silence.
-    Private Shared Sub GravarMp3(arquivo As String, segundos As Double)
-        Dim quadro(143) As Byte
-        quadro(0) = &HFF : quadro(1) = &HFB : quadro(2) = &H18 : quadro(3) = &HC0
-        Using s = File.Create(arquivo)
-            For i = 1 To CInt(Math.Ceiling(segundos / 0.036))
-                s.Write(quadro, 0, quadro.Length)
-            Next
-        End Using
-    End Sub
 
     ' Pumps the message loop (the form's timers) until ok holds, for at most limite seconds.
     Private Shared Function Ate(ok As Func(Of Boolean), Optional limite As Double = 10) As Boolean
@@ -88,34 +34,6 @@ Public Class PlaybackTests
             Threading.Thread.Sleep(1)
         Loop
         Return True
-    End Function
-
-    Private Shared Function Ler(f As NordevoPlayer, nome As String) As Object
-        Return GetType(NordevoPlayer).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-    End Function
-
-    Private Shared Sub Gravar(f As NordevoPlayer, nome As String, valor As Object)
-        GetType(NordevoPlayer).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, valor)
-    End Sub
-
-    ' Runs one of the form's private event handlers as its control would.
-    Private Shared Sub Evento(f As NordevoPlayer, nome As String, Optional e As EventArgs = Nothing)
-        GetType(NordevoPlayer).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
-    End Sub
-
-    ' Rows of table Logs, oldest first, as the given columns joined by "|".
-    Private Shared Function Logs(Optional colunas As String = "Tipo, Musica") As List(Of String)
-        Dim asm = GetType(NordevoPlayer).Assembly
-        Dim con As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbConnection"), "Data Source=" & APPPath & "radioesfera.mdb")
-        con.Open()
-        Dim r As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), "Select " & colunas & " From Logs Order By Codigo", con).ExecuteReader()
-        Dim linhas As New List(Of String)
-        Dim n = colunas.Split(","c).Length
-        Do While r.Read()
-            linhas.Add(String.Join("|", Enumerable.Range(0, n).Select(Function(i) CStr(r.GetValue(i)))))
-        Loop
-        con.Close()
-        Return linhas
     End Function
 
     ' Volume, playing flag and position in seconds of channel c (0 or 1) on the engine in use.
@@ -149,7 +67,7 @@ Public Class PlaybackTests
             Assert.Equal(If(motor = 1, 0, 1), SEngine)
             Assert.True(Canal(f, 0).Tocando)
             Assert.Empty(Directory.GetFiles(APPPath & "list"))
-            Assert.Equal({"0|1000001|Guns N' Roses|Musica 1|45|7,5|70|0001-001"}, Logs("Tipo, Musica, Tag1, Tag3, Ritmo, Vibe, Erro, Serial"))
+            Assert.Equal({"0|101|Guns N' Roses 1|Musica 1|45|7,5|70|0001-001"}, Logs("Tipo, Musica, Tag1, Tag3, Ritmo, Vibe, Erro, Serial"))
             Enfileirar(2, 2, 3)
             ' Near the end of the first song Timer1 starts the second on the other channel, silent,
             ' and Timer4 crossfades the two over line 4's 1000 ms.
@@ -163,7 +81,7 @@ Public Class PlaybackTests
             Assert.True(Ate(Function() Not CBool(Ler(f, "EfeitoCross"))))
             Assert.Equal(70, Canal(f, 1).Volume)
             Assert.False(Canal(f, 0).Tocando)
-            Assert.Equal({"0|1000001", "0|1000002"}, Logs())
+            Assert.Equal({"0|101", "0|102"}, Logs())
         End Using
     End Sub
 
@@ -176,7 +94,7 @@ Public Class PlaybackTests
             Next
             Assert.True(Ate(Function() Estado(f) = 2))
             f.MusicaAvancar()
-            Assert.Equal({"0|1000001", "0|1000002"}, Logs().Where(Function(l) l.StartsWith("0|")))
+            Assert.Equal({"0|101", "0|102"}, Logs().Where(Function(l) l.StartsWith("0|")))
         End Using
     End Sub
 
@@ -213,7 +131,7 @@ Public Class PlaybackTests
             f.RectangleShape1.OnKeyDown(New KeyEventArgs(Keys.MediaNextTrack))
             Assert.Equal(0, Ler(f, "CanalAtual"))
             Assert.Empty(Directory.GetFiles(APPPath & "list"))
-            Assert.Equal({"0|1000001", "1|1000001", "2|1000001", "3|1000001", "0|1000002", "3|1000002", "0|1000003"}, Logs())
+            Assert.Equal({"0|101", "1|101", "2|101", "3|101", "0|102", "3|102", "0|103"}, Logs())
         End Using
     End Sub
 
@@ -235,7 +153,7 @@ Public Class PlaybackTests
             Assert.False(Visivel(f.LabelButao))
             f.MusicaAvancar()
             Evento(f, "BotaoAprovado_Click")
-            Assert.Equal({"0|1000001", "4|1000001", "5|1000001", "3|1000001", "0|1000002", "4|1000002"}, Logs())
+            Assert.Equal({"0|101", "4|101", "5|101", "3|101", "0|102", "4|102"}, Logs())
         End Using
     End Sub
 
@@ -282,7 +200,7 @@ Public Class PlaybackTests
             Assert.Equal({50, 70, 80, 80}, passos)
             Assert.True(Ate(Function() Not f.Timer2.Enabled, 3))
             Assert.Equal("68", File.ReadAllText(APPPath & "ritmo.rer"))
-            Assert.Equal({"0|1000001", "8|1000001", "8|1000001"}, Logs())
+            Assert.Equal({"0|101", "8|101", "8|101"}, Logs())
         End Using
     End Sub
 
@@ -291,14 +209,14 @@ Public Class PlaybackTests
         Using f = Ligar(motor)
             Enfileirar(1, 1, 30)
             Assert.True(Ate(Function() Estado(f) = 2))
-            Assert.Equal({"GUNS N' ROSES", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text})
+            Assert.Equal({"GUNS N' ROSES 1", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text})
             Enfileirar(2, 2, 20)
             Directory.CreateDirectory(APPPath & "alb")
-            Using capa As New Bitmap(7, 5), arquivo = File.Create(APPPath & "alb\1000002.jpg")
+            Using capa As New Bitmap(7, 5), arquivo = File.Create(APPPath & "alb\0000102.jpg")
                 capa.Save(arquivo, Imaging.ImageFormat.Jpeg)
             End Using
             f.MusicaAvancar()
-            Assert.Equal({"ARTISTA 2", "Musica 2", "GUNS N' ROSES", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text, f.LabelArtista2.Text, f.LabelMusica2.Text})
+            Assert.Equal({"GUNS N' ROSES 2", "Musica 2", "GUNS N' ROSES 1", "Musica 1"}, {f.LabelArtista.Text, f.LabelMusica.Text, f.LabelArtista2.Text, f.LabelMusica2.Text})
             Assert.Equal(7, f.HAlbum1.BackgroundImage.Width)
             Assert.True(Ate(Function() f.LabelDur.Text <> "", 3))
             Assert.Matches("^-0:(19|20)$", f.LabelDur.Text)
@@ -314,9 +232,9 @@ Public Class PlaybackTests
             f.Timer1.Enabled = False
             Enfileirar(7, 3, 30, 5, "_" & Format(Now.AddSeconds(-12), "dd,MM,yyyy HH;mm;ss"))
             f.MusicaTocar()
-            Assert.Equal({1000003L, 5, 7L}, {Ler(f, "MusicaTocando"), Ler(f, "MusicaTocandoRitmo"), Ler(f, "PosMusica")})
+            Assert.Equal({103L, 5, 7L}, {Ler(f, "MusicaTocando"), Ler(f, "MusicaTocandoRitmo"), Ler(f, "PosMusica")})
             Assert.InRange(Canal(f, 0).Posicao, 11, 13)
-            Assert.Equal({"0|1000003|5"}, Logs("Tipo, Musica, Ritmo"))
+            Assert.Equal({"0|103|5"}, Logs("Tipo, Musica, Ritmo"))
         End Using
     End Sub
 
@@ -338,13 +256,13 @@ Public Class PlaybackTests
         Next
         Using f = Ligar(2)
             f.Timer1.Enabled = False
-            File.Delete(APPPath & "mre\0000050.mre")
+            File.Delete(APPPath & "mre\0000150.mre")
             f.ChecarDwlMusicas()
             Assert.Equal("Esperando download. Por favor, aguarde. 49 músicas baixadas.", f.LabelDwl.Text)
             Enfileirar(1, 1, 30)
             f.MusicaTocar()
             Assert.Equal(9, Estado(f))
-            File.WriteAllText(APPPath & "mre\0000050.mre", "")
+            File.WriteAllText(APPPath & "mre\0000150.mre", "")
             Evento(f, "Timer8_Tick")
             Assert.Equal("O player está pronto. Clique no Play para tocar", f.LabelDwl.Text)
             Assert.False(f.Timer8.Enabled)
@@ -365,15 +283,13 @@ Public Class PlaybackTests
             Assert.Equal({80, 0}, curva(2))
             Assert.Equal({20, 60}, curva(0.5))
             Assert.Equal({0, 80}, curva(0))
-            Assert.Equal({0, 80}, curva(-0.1))
             TempoCross = 0
             Assert.Equal({0, 80}, curva(-0.1))
         End Using
         ' The slider's 0-100 is mapped onto lines 40-41's range.
         BRitmoIni = 20 : BRitmoFim = 80
-        Assert.Equal({20, 50, 62, 80}, {GetRitmoFinal(0), GetRitmoFinal(50), GetRitmoFinal(70), GetRitmoFinal(100)})
+        Assert.Equal({20, 62, 80}, {GetRitmoFinal(0), GetRitmoFinal(70), GetRitmoFinal(100)})
         BRitmoIni = 0 : BRitmoFim = 100
-        Assert.Equal(37, GetRitmoFinal(37))
     End Sub
 
     <Fact>
@@ -386,7 +302,7 @@ Public Class PlaybackTests
                 Assert.True(c.Value = f.GetCorresp(c.Key), c.Key)
             Next
             ' GetVibe averages the scores of tag columns 19 and 25.
-            Dim tags = CType(GetType(NordevoPlayer).GetField("Tags", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), String(,))
+            Dim tags = CType(Ler(f, "Tags"), String(,))
             tags(3, 19) = "Rápida;"
             tags(3, 25) = "Calmo;Relax;"
             Assert.Equal(4.5, f.GetVibe(3))

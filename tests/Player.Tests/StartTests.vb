@@ -5,25 +5,6 @@
 ''' </summary>
 Public Class StartTests
 
-    ' redb.rdb as the companion program leaves it: 33 lines per song, each character as its
-    ' 5-digit code.
-    Private Shared Sub GravarAcervo(arquivo As String, musicas As Integer)
-        Dim linhas As New List(Of String)
-        For m = 1 To musicas
-            Dim campos(32) As String
-            campos(0) = CStr(100 + m)
-            campos(1) = "Artista " & m
-            campos(3) = "Canção " & m
-            campos(18) = CStr(200 + m)
-            campos(19) = "Rápida;"
-            campos(25) = "Internacional"
-            For Each c In campos
-                linhas.Add(String.Concat(If(c, "").Select(Function(x) AscW(x).ToString("00000"))))
-            Next
-        Next
-        File.WriteAllLines(arquivo, linhas)
-    End Sub
-
     <Fact> Public Sub Arranque_PassosAposALicenca()
         Dim dirplayer = NovaInstalacao(New Dictionary(Of Integer, String) From {
             {1, "Loja Centro"}, {4, "3000"}, {14, "30"}, {15, "2"}, {16, "-20"}, {32, "2"},
@@ -39,7 +20,7 @@ Public Class StartTests
         Directory.CreateDirectory(dirplayer & "mre")
         File.WriteAllText(dirplayer & "mre/0000101.mre", "")
         File.WriteAllText(dirplayer & "mre/0000102.mre", "")
-        GravarAcervo(dirplayer & "redb.rdb", 5)
+        Acervo(dirplayer, 5, artista:="Canção")
         Liberar()
         APPPath = ""
         Dim p = Player()
@@ -55,10 +36,11 @@ Public Class StartTests
         p.ChecarDwlMusicas()
 
         Assert.True(File.Exists(dirplayer & "backupbanco/radioesfera.mdb"))
-        Dim tags = CType(GetType(NordevoPlayer).GetField("Tags", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(p), String(,))
-        Assert.Equal({"105", "Artista 5", "Canção 5", "205", "5"}, {tags(5, 0), tags(5, 1), tags(5, 3), tags(5, 18), tags(5, 33)})
+        Dim tags = CType(Ler(p, "Tags"), String(,))
+        Assert.Equal({"105", "Canção 5", "Musica 5", "105", "7,5"}, {tags(5, 0), tags(5, 1), tags(5, 3), tags(5, 18), tags(5, 33)})
         Assert.Equal("", tags(6, 0))
         Assert.Equal("Loja Centro", p.Label1.Text)
+        Assert.All({p.BackgroundImage, p.Icon, p.BotaoPause.BackgroundImage}, AddressOf Assert.NotNull) ' the form's images
         Assert.Equal(3000, TempoCross)
         Assert.Equal(6, MRitmo(0, 10))
         Assert.Equal(7, MRitmo(1, 12))
@@ -120,7 +102,7 @@ Public Class StartTests
     <Fact> Public Sub ChecarCadastro_SemCadastro_AbreRegistrarDadosEGravaCadIni()
         NovaInstalacao()
         Assert.True(Player().ChecarCadastro())
-        Dim f = WindowsApplication2.My.MyProject.Forms.RegistrarDados
+        Dim f = Formas.RegistrarDados
         Assert.True(f.Visible)
         f.Loja.Text = "Loja; Centro"
         f.DDD1.Text = "21"

@@ -5,56 +5,6 @@
 ''' </summary>
 Public Class VinhetaTests
 
-    ' A silent WAV of the given length.
-    Private Shared Sub Wav(arquivo As String, Optional segundos As Double = 0.2)
-        Directory.CreateDirectory(Path.GetDirectoryName(arquivo))
-        Using w As New NAudio.Wave.WaveFileWriter(arquivo, New NAudio.Wave.WaveFormat(8000, 8, 1))
-            Dim dados(CInt(segundos * 8000) - 1) As Byte
-            w.Write(dados, 0, dados.Length)
-        End Using
-    End Sub
-
-    ' Reads or sets one of the main form's private fields.
-    Private Shared Function Campo(nome As String, Optional valor As Object = Nothing) As Object
-        Dim f = GetType(NordevoPlayer).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance)
-        If valor IsNot Nothing Then f.SetValue(Player(), valor)
-        Return f.GetValue(Player())
-    End Function
-
-    ' Runs a form's private event handler as its control would.
-    Private Shared Sub Clicar(f As Form, handler As String)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-    End Sub
-
-    ' An installation behind the licence with config lines as given, a six-song catalogue and the
-    ' main form past AbrirConfig and CarregarMusicas, nothing playing, its timers off (tests call
-    ' what the timers would). Returns APPPath.
-    Private Shared Function Instalar(Optional linhas As Dictionary(Of Integer, String) = Nothing) As String
-        Dim app = NovaInstalacao(linhas)
-        Liberar()
-        Directory.CreateDirectory(app & "list")
-        Directory.CreateDirectory(app & "temp")
-        Dim catalogo As New List(Of String)
-        For m = 1 To 6
-            Dim campos(32) As String
-            campos(0) = 1000000 + m
-            catalogo.AddRange(campos.Select(Function(c) CriptografarStr(If(c, ""))))
-        Next
-        File.WriteAllLines(app & "redb.rdb", catalogo)
-        Player().Timer1.Enabled = False : Player().Timer3.Enabled = False : Player().Timer4.Enabled = False
-        Player().AbrirConfig(1)
-        Player().CarregarMusicas(0)
-        Campo("EstadoPlayer", 1) : Campo("EfeitoCrossVinheta", 0) : Campo("CanalAtual", 0)
-        For Each efeito In {"EfeitoFade", "EfeitoCross", "EfeitoAvançar", "EfeitoMudandoRitmo"}
-            Campo(efeito, False)
-        Next
-        NumEspecial = 0 : TocandoEspecial = False : TocandoEmergencia = 0 : NumVinhetaFixa = 0 : PosVinhetaFixa = 0
-        For i = 0 To 100
-            EspecialShopping(i) = "" : EspecialShoppingUlt(i) = Nothing
-        Next
-        Return app
-    End Function
-
     ' Form1_Load's jingle set-up: the folder (config lines 37-39), then VH.txt.
     Private Shared Sub CarregarComoNoInicio()
         VinhetaAtu = 0 : PosVinheta = NVinheta : FazerVinheta = False : TocandoVinheta = False : ModoVinheta = 0
@@ -66,22 +16,17 @@ Public Class VinhetaTests
         PosVinheta = NVinheta
     End Sub
 
-    Private Shared Sub Enfileirar(app As String, i As Integer)
-        File.WriteAllText(app & "list/" & Format(i, "000000") & "_" & (1000000 + (i - 1) Mod 6 + 1) & "_050.lre", "")
-        Wav(app & "temp/" & Format(i, "000000") & ".mrt")
-    End Sub
-
     ' Queues songs 1..n one at a time (list\*.lre and temp\*.mrt), each when the last is taken, and
     ' calls MusicaTocar as Timer1 does at each track's end; returns what started: songs by number,
     ' jingles by name.
     Private Shared Function Tocar(app As String, n As Integer) As List(Of String)
         Dim tocadas As New List(Of String)
         For i = 1 To n
-            Enfileirar(app, i)
+            Enfileirar(i, i, 0.2)
             For k = 1 To 4
-                Campo("TocouMusica", False)
+                Gravar(Player(), "TocouMusica", False)
                 Player().MusicaTocar()
-                If Campo("TocouMusica") Then tocadas.Add(If(TocandoVinheta, NomeVinheta, CStr(Campo("PosMusica"))))
+                If Ler(Player(), "TocouMusica") Then tocadas.Add(If(TocandoVinheta, NomeVinheta, CStr(Ler(Player(), "PosMusica"))))
                 If Directory.GetFiles(app & "list").Length = 0 Then Exit For
             Next
         Next
@@ -91,7 +36,7 @@ Public Class VinhetaTests
     <Fact> Public Sub VinhetasDaPasta_UmaACadaNVinhetaMusicasEmOrdem()
         Dim pasta = Path.GetTempPath() & "vinhetas-" & Guid.NewGuid().ToString("N")
         Wav(pasta & "/a.wav") : Wav(pasta & "/b.mp3") : File.WriteAllText(pasta & "/leia.txt", "")
-        Dim app = Instalar(New Dictionary(Of Integer, String) From {{37, "2"}, {38, pasta}, {39, "0"}})
+        Dim app = Preparar(New Dictionary(Of Integer, String) From {{37, "2"}, {38, pasta}, {39, "0"}})
         CarregarComoNoInicio()
         Dim t = Tocar(app, 7)
         ' In the folder's order, which Mono leaves unsorted: the first again after the last.
@@ -104,7 +49,7 @@ Public Class VinhetaTests
         For Each n In {"a.wav", "b.mp3", "c.wav", "d.mp3", "leia.txt"}
             Wav(pasta & "/" & n)
         Next
-        Instalar(New Dictionary(Of Integer, String) From {{37, "1"}, {38, pasta}, {39, "1"}})
+        Preparar(New Dictionary(Of Integer, String) From {{37, "1"}, {38, pasta}, {39, "1"}})
         CarregarComoNoInicio()
         Assert.Equal(4, NumVinhetas)
         Assert.Equal({"a.wav", "b.mp3", "c.wav", "d.mp3"}, EndVinhetaArq.Take(4).Select(Function(v) Path.GetFileName(v.Replace("\", "/"))).OrderBy(Function(x) x))
@@ -117,7 +62,7 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub VHtxt_BlocoDeVinhetaEGrupoACadaNVinhetaMusicas()
-        Dim app = Instalar()
+        Dim app = Preparar()
         Wav(app & "VH/promo.wav") : Wav(app & "VH/oferta.wav")
         VH(app, "1;Promo;-;-;promo.wav;42;-;-;", "2;Oferta;-;-;oferta.wav;43;-;-;", "==@FIM@==",
            "10;1+2+;", "==@FIM@==", "20;-;-;V1+G10+;", "==@FIM@==", "1;", "==@FIM@==", "==@FIM@==")
@@ -132,7 +77,7 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub VHtxt_DatasArquivoSeriaisGruposBlocosChamadasEHorarios()
-        Dim app = Instalar()
+        Dim app = Preparar()
         Wav(app & "VH/um.wav")
         VH(app, "1;Um;-;-;um.wav;41;-;-;", "2;Futura;01/01/2099;-;um.wav;42;-;-;", "3;Vencida;-;01/01/2000;um.wav;43;-;-;",
            "4;Sem arquivo;-;-;falta.wav;44;-;-;", "5;Outra loja;-;-;um.wav;45;0002-002;-;", "6;Esta loja;-;-;um.wav;46;0002-002,0001-001;-;",
@@ -164,12 +109,12 @@ Public Class VinhetaTests
     End Function
 
     <Fact> Public Sub SpotTxt_EntraNaFilaUmaVezNoHorarioETocaEmSeguida()
-        Dim app = Instalar(New Dictionary(Of Integer, String) From {{36, "1"}})
+        Dim app = Preparar(New Dictionary(Of Integer, String) From {{36, "1"}})
         Wav(app & "SPOT/aviso.wav")
         File.WriteAllLines(app & "Spot.txt", {Spot(Now.DayOfWeek + 1, Now, "Aviso")})
         Player().CarregarShopping()
         For i = 1 To 3
-            Clicar(Player(), "Timer3_Tick")
+            Evento(Player(), "Timer3_Tick")
         Next
         Assert.Equal(1, NumEspecial)
         Assert.Equal("Aviso", MusicaEspecial(1))
@@ -181,7 +126,7 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub Horarios_SoNoDiaENoMinutoDeCadaUm()
-        Dim app = Instalar()
+        Dim app = Preparar()
         Wav(app & "SPOT/aviso.wav")
         Dim hoje = Now.DayOfWeek + 1
         File.WriteAllLines(app & "Spot.txt", {Spot(0, Now, "Zero"), Spot(hoje, Now, "Sem arquivo", "falta.wav"), Spot(hoje Mod 7 + 1, Now, "Amanha"),
@@ -204,12 +149,12 @@ Public Class VinhetaTests
     Private Shared Function AbrirEspecial(app As String, ParamArray chamadas As String()) As Especial
         Directory.CreateDirectory(app & "especial")
         File.WriteAllLines(app & "especial/chamadas.txt", chamadas)
-        Clicar(Player(), "BotaoShopping_Click")
-        Return WindowsApplication2.My.MyProject.Forms.Especial
+        Evento(Player(), "BotaoShopping_Click")
+        Return Formas.Especial
     End Function
 
     <Fact> Public Sub Especial_PresetsVinhetasDoVHtxtETocarAgora()
-        Dim app = Instalar()
+        Dim app = Preparar()
         Wav(app & "VH/promo.wav")
         VH(app, "1;Promo;-;-;promo.wav;42;-;-;", "==@FIM@==", "==@FIM@==", "==@FIM@==", "1;", "==@FIM@==")
         CarregarComoNoInicio()
@@ -220,10 +165,10 @@ Public Class VinhetaTests
             Assert.Equal({"Aviso", "Recado"}, {esp.ButtonVH1, esp.ButtonVH2, esp.ButtonVH3}.Where(Function(b) b.Visible).Select(Function(b) b.Text))
             Assert.Equal({"Promo COD:42."}, esp.ListVinhetas.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             esp.ListVinhetas.Items(0).Selected = True
-            Clicar(esp, "ListVinhetas_DoubleClick")
+            Evento(esp, "ListVinhetas_DoubleClick")
             Assert.Equal({"Promo COD:42."}, MusicaEspecial.Skip(1).Take(NumEspecial))
-            Clicar(esp, "Button2_Click") ' TOCAR AGORA: the song fades out, then the jingle plays
-            Assert.True(Campo("EfeitoFade"))
+            Evento(esp, "Button2_Click") ' TOCAR AGORA: the song fades out, then the jingle plays
+            Assert.True(Ler(Player(), "EfeitoFade"))
             Player().MusicaTocar()
             Player().MusicaTocar()
             Assert.EndsWith("VH\promo.wav", Player().WMP3.URL)
@@ -232,7 +177,7 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub ChamadasTxt_TiposCamposObrigatoriosEOnzePresets()
-        Dim app = Instalar()
+        Dim app = Preparar()
         ModoShopping = 1
         Dim validas = Enumerable.Range(1, 9).Select(Function(i) "SAPI;Extra " & i & ";Texto;")
         Using esp = AbrirEspecial(app, {"SAPI;Sem texto;;", "MSG;Zero;0;a;b;c;", "MSG;Incompleta;1;Texto;;f.wav;", "XYZ;Outra;1;",
@@ -246,7 +191,7 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub LancarMensagem_PlacaTextoFaladoEGravacaoEntramNaFilaETocam()
-        Dim app = Instalar()
+        Dim app = Preparar()
         For Each n In {"placa/inicio.mp3", "placa/fim.mp3", "placa/A.wav", "placa/B.wav", "msg/inimsg.wav", "msg/fimmsg.wav", "msg/i1.wav", "msg/f1.wav"}
             Wav(app & "especial/" & n)
         Next
@@ -254,30 +199,29 @@ Public Class VinhetaTests
         ModoShopping = 1
         Dim gravado As String
         Using esp = AbrirEspecial(app, "SAPI;Aviso;Atenção #, ao caixa;", "MSG;Recado;1;Chamando;i1.wav;f1.wav;")
-            Clicar(esp, "Button1_Click") ' plate: only the characters with a clip are spoken
-            Dim lm = WindowsApplication2.My.MyProject.Forms.LancarMensagem
+            Evento(esp, "Button1_Click") ' plate: only the characters with a clip are spoken
+            Dim lm = Formas.LancarMensagem
             lm.TextPlaca.Text = "AB1"
-            Clicar(lm, "Button1_Click")
+            Evento(lm, "Button1_Click")
             esp.EditLancarMensagem(0)
-            lm = WindowsApplication2.My.MyProject.Forms.LancarMensagem
+            lm = Formas.LancarMensagem
             lm.TextPlaca.Text = "Maria"
-            Clicar(lm, "Button1_Click")
+            Evento(lm, "Button1_Click")
             esp.EditLancarMensagem(1)
-            lm = WindowsApplication2.My.MyProject.Forms.LancarMensagem
+            lm = Formas.LancarMensagem
             Assert.False(lm.Button1.Enabled)
-            Clicar(lm, "CmdGravar_Click")
+            Evento(lm, "CmdGravar_Click")
             Threading.Thread.Sleep(300)
-            Clicar(lm, "CmdFimGravacao_Click")
+            Evento(lm, "CmdFimGravacao_Click")
             gravado = lm.TextArqGravado.Text
-            Clicar(lm, "Button1_Click")
+            Evento(lm, "Button1_Click")
         End Using
         Assert.Equal({"Placa: AB", "Placa: AB", "Aviso: Maria", "Recado"}, MusicaEspecial.Skip(1).Take(NumEspecial))
         ' Each clip plays on WMP3 in turn, one per call as each ends; the <SAPI> text goes to espeak-ng,
         ' here a script that keeps what it is given.
         Dim bin = Path.GetTempPath() & "espeak-" & Guid.NewGuid().ToString("N")
         Directory.CreateDirectory(bin)
-        File.WriteAllText(bin & "/espeak-ng", "#!/bin/sh" & vbLf & "cat >> """ & bin & "/falado.txt""" & vbLf)
-        Process.Start("chmod", "+x " & bin & "/espeak-ng").WaitForExit()
+        Executavel(bin & "/espeak-ng", "cat >> """ & bin & "/falado.txt""")
         Dim caminho = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", bin & ":" & caminho)
         Dim tocados As New List(Of String), ultimo = Player().WMP3.URL
@@ -299,30 +243,30 @@ Public Class VinhetaTests
     End Sub
 
     <Fact> Public Sub Emergencia_ComASenhaTocaSobreTudoEnquantoLigada()
-        Dim app = Instalar()
+        Dim app = Preparar()
         Wav(app & "especial/emergencia.wav", 0.1)
         Tocar(app, 1)
-        Dim senha = WindowsApplication2.My.MyProject.Forms.FormSenhaEmergencia
+        Dim senha = Formas.FormSenhaEmergencia
         senha.Show()
         senha.Text1.Text = "1234"
-        Assert.Equal({"Senha Inválida"}, Dialogos(Sub() Clicar(senha, "Button1_Click")))
+        Assert.Equal({"Senha Inválida"}, Dialogos(Sub() Evento(senha, "Button1_Click")))
         senha.Text1.Text = "2013"
-        Clicar(senha, "Button1_Click")
-        Using em = WindowsApplication2.My.MyProject.Forms.Emergencia
+        Evento(senha, "Button1_Click")
+        Using em = Formas.Emergencia
             Assert.True(em.Visible)
-            Clicar(em, "Button1_Click")
+            Evento(em, "Button1_Click")
             Assert.EndsWith("especial\emergencia.wav", Player().WMP3.URL)
             Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, Player().WMP3.playState)
-            Assert.True(Campo("EfeitoFade"))
+            Assert.True(Ler(Player(), "EfeitoFade"))
             ' While on, the next call after it ends (Timer1 then clears TocandoEspecial) plays it again.
-            Enfileirar(app, 2)
+            Enfileirar(2, 2, 0.2)
             Threading.Thread.Sleep(200)
             Assert.Equal(WMPLib.WMPPlayState.wmppsStopped, Player().WMP3.playState)
             TocandoEspecial = False
             Player().MusicaTocar()
             Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, Player().WMP3.playState)
             Assert.Single(Directory.GetFiles(app & "list"))
-            Clicar(em, "Button2_Click")
+            Evento(em, "Button2_Click")
             Assert.Equal(WMPLib.WMPPlayState.wmppsStopped, Player().WMP3.playState)
         End Using
         TocandoEspecial = False

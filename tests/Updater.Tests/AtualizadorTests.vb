@@ -54,7 +54,7 @@ Public Class AtualizadorTests
     <Fact> Public Sub ChecarEnds_TiraABarraFinalEPoeODriveDaInstalacao()
         Dim f = NovoForm()
         Try
-            Campo(f, "EndProg") = "D:\Nordevo\"
+            Gravar(f, "EndProg", "D:\Nordevo\")
             Assert.Equal("D:\Musicas", f.ChecarEnds("#:\Musicas\"))
             Assert.Equal("/srv/musicas", f.ChecarEnds("/srv/musicas"))
             Assert.Null(f.ChecarEnds(Nothing))
@@ -71,7 +71,7 @@ Public Class AtualizadorTests
                     File.WriteAllLines(Comum & "/config.ini", Enumerable.Range(1, 12).Select(Function(i) "linha" & i))
 
                     Assert.True(f.AbrirConfig())
-                    Assert.Equal({"linha3", "linha8", "linha11"}, {Campo(f, "EndDirPlayer"), Campo(f, "EndVideoFundo"), Campo(f, "EndVideoPri")})
+                    Assert.Equal({"linha3", "linha8", "linha11"}, {Ler(f, "EndDirPlayer"), Ler(f, "EndVideoFundo"), Ler(f, "EndVideoPri")})
                 End Sub)
     End Sub
 
@@ -81,15 +81,6 @@ Public Class AtualizadorTests
         f.Timer1.Enabled = False
         Return f
     End Function
-
-    Private Shared Property Campo(f As Form1, nome As String) As String
-        Get
-            Return GetType(Form1).GetField(nome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-        End Get
-        Set(valor As String)
-            GetType(Form1).GetField(nome, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, valor)
-        End Set
-    End Property
 
     ' Closing the key writes it to Mono's registry files, where the updater's own OpenSubKey reads it.
     Private Shared Sub GravarDiretorio(valor As Object)

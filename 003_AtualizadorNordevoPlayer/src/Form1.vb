@@ -434,9 +434,9 @@ Public Class Form1
         Dim oProcessas As Process()
         Dim oProcessas2 As Process()
         Dim oProcessas3 As Process()
-        ' The player is restarted afterwards only when more than one "Nordevo Player" process is
-        ' running at this point. All of them are killed just below.
-        If Process.GetProcessesByName("Nordevo Player").Length > 1 Then
+        ' The player is restarted afterwards only when a "Nordevo Player" process is running at
+        ' this point. All of them are killed just below.
+        If Process.GetProcessesByName("Nordevo Player").Length > 0 Then
             Reinicializar = True
         Else
             Reinicializar = False
@@ -616,6 +616,8 @@ Public Class Form1
             ok = oFile.ReadLine
             ok = oFile.ReadLine
             EndDirPlayer = oFile.ReadLine
+            ' As in the player, "apppath" is the dirplayer folder beside its executable.
+            If EndDirPlayer = "apppath" Then EndDirPlayer = System.IO.Path.Combine(EndProg, "dirplayer")
             ok = oFile.ReadLine
             ok = oFile.ReadLine
             ok = Val(ok)

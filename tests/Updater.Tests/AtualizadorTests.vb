@@ -9,45 +9,34 @@ Public Class AtualizadorTests
 
     <Fact> Public Sub AtualizarNordevo_LevaCadaArquivoAondeOPlayerOLe()
         Isolado(Sub(f, pac, inst)
-                    Dim prog = inst & "/prog/", dp = inst & "/dirplayer"
-                    Directory.CreateDirectory(prog)
+                    ' Line 3 "apppath", as the build ships it: the dirplayer folder beside the player, whose database stays.
+                    Dim prog = inst & "/prog/", dp = prog & "dirplayer"
+                    Escrever(dp & "/radioesfera.mdb", "antigo")
+                    Escrever(dp & "/RadioNordevoIE.exe", "antigo")
                     GravarDiretorio(prog)
                     Dim cfg = Enumerable.Range(1, 11).Select(Function(i) "linha" & i).ToArray()
-                    cfg(2) = dp : cfg(7) = inst & "/fundo" : cfg(10) = inst & "/principal"
+                    cfg(2) = "apppath" : cfg(7) = inst & "/fundo" : cfg(10) = inst & "/principal"
                     Directory.CreateDirectory(pac & "/atu")
                     File.WriteAllLines(pac & "/atu/config.ini", cfg)
                     Dim destinos = New Dictionary(Of String, String) From {
                         {"atu/Nordevo Player.exe", prog & "Nordevo Player.exe"}, {"atu/JaltaVio.exe", prog & "JaltaVio.exe"},
                         {"atu/ritmo.ini", Comum & "/ritmo.ini"}, {"dirplayer/RadioNordevoIE.exe", dp & "/RadioNordevoIE.exe"},
-                        {"dirplayer/radioesfera.mdb", dp & "/radioesfera.mdb"}, {"dirplayer/alb/0000001.jpg", dp & "/alb/0000001.jpg"},
+                        {"dirplayer/alb/0000001.jpg", dp & "/alb/0000001.jpg"},
                         {"dirplayer/mre/0000001.mre", dp & "/mre/0000001.mre"}, {"Fundo/f.mp4", inst & "/fundo/f.mp4"},
                         {"Principal/bloco/p.mp4", inst & "/principal/bloco/p.mp4"}}
                     For Each d In destinos
                         Escrever(pac & "/" & d.Key, d.Key)
                     Next
+                    Escrever(pac & "/dirplayer/radioesfera.mdb", "novo")
 
                     Assert.Equal(1, f.AtualizarNordevo())
 
                     For Each d In destinos
                         Assert.Equal(d.Key, File.ReadAllText(d.Value))
                     Next
+                    Assert.Equal("antigo", File.ReadAllText(dp & "/radioesfera.mdb"))
                     Assert.Equal(cfg, File.ReadAllLines(Comum & "/config.ini"))
                     Assert.True(Directory.Exists(dp & "/list") AndAlso Directory.Exists(dp & "/temp"))
-                End Sub)
-    End Sub
-
-    <Fact> Public Sub CopiarDirPlayer_MantemOBancoDaInstalacao()
-        Isolado(Sub(f, pac, inst)
-                    For Each a In {"radioesfera.mdb", "RadioNordevoIE.exe"}
-                        Escrever(pac & "/dirplayer/" & a, "novo")
-                        Escrever(inst & "/dirplayer/" & a, "antigo")
-                    Next
-                    Directory.CreateDirectory(pac & "/dirplayer/alb")
-                    Directory.CreateDirectory(pac & "/dirplayer/mre")
-
-                    Assert.Equal(1, f.CopiarDirPlayer(inst & "/dirplayer", 0))
-                    Assert.Equal("antigo", File.ReadAllText(inst & "/dirplayer/radioesfera.mdb"))
-                    Assert.Equal("novo", File.ReadAllText(inst & "/dirplayer/RadioNordevoIE.exe"))
                 End Sub)
     End Sub
 

@@ -757,6 +757,7 @@ Partial Class Config
         'OpFundo
         '
         Me.OpFundo.AutoSize = True
+        Me.OpFundo.Checked = True
         Me.OpFundo.Location = New System.Drawing.Point(12, 31)
         Me.OpFundo.Margin = New System.Windows.Forms.Padding(4)
         Me.OpFundo.Name = "OpFundo"

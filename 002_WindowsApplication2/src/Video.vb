@@ -530,7 +530,8 @@ Public Class Video
     ''' commercials, plus one music clip when BlocoEspecialTipo is 2. OAT holds each slot's
     ''' commercial index and OAM its music index, with -1 for the other kind. Until every clip of a
     ''' kind has been used once, picks of that kind are unique across the whole list; after that
-    ''' they only have to differ from the last four slots.
+    ''' they only have to differ from the last four slots, or from the last (clips of that kind - 1)
+    ''' slots when there are fewer, so that one clip always lies outside them.
     ''' </summary>
     Public Sub NovaSequenciaVideoTaco()
         Dim NoSeq As Boolean
@@ -562,9 +563,9 @@ Public Class Video
                         End If
                     Else
                         If NoSeq = True Then
-                            ' The window starts at Arq2 - 4, and indices below 0 near the start of
-                            ' the list are skipped.
-                            For Item = Arq2 - 4 To Arq2 - 1
+                            ' The window starts at Arq2 - 4, or closer with fewer than five
+                            ' commercials, and indices below 0 near the start of the list are skipped.
+                            For Item = Arq2 - Math.Min(4, NumTacoComercialFundo - 1) To Arq2 - 1
                                 If Item >= 0 Then
                                     If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
@@ -589,7 +590,7 @@ Public Class Video
                         End If
                     Else
                         If NoSeq = True Then
-                            For Item = Arq2 - 4 To Arq2 - 1
+                            For Item = Arq2 - Math.Min(4, NumTacoMusic - 1) To Arq2 - 1
                                 If Item >= 0 Then
                                     If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
@@ -653,7 +654,7 @@ Public Class Video
                     End If
                 Else
                     If NoSeq = True Then
-                        For Item = Arq2 - 7 To Arq2 - 1
+                        For Item = Arq2 - Math.Min(7, NumTacoComercial - 1) To Arq2 - 1
                             If Item >= 0 Then
                                 If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             End If
@@ -677,7 +678,7 @@ Public Class Video
                         End If
                     Else
                         If NoSeq = True Then
-                            For Item = Arq2 - 7 To Arq2 - 1
+                            For Item = Arq2 - Math.Min(7, NumTacoRir - 1) To Arq2 - 1
                                 If Item >= 0 Then
                                     If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If

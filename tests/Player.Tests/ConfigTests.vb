@@ -145,6 +145,22 @@ Public Class ConfigTests
             v.CarregarVideosFundo()
             Assert.True(Threading.Tasks.Task.Run(Sub() v.VideoTocar()).Wait(5000))
             Assert.EndsWith("so.mp4", v.WMPVideo.URL)
+            ' Taco lists with fewer clips than the last picks they avoid: three commercials and one music clip in the
+            ' background, two commercials and one comedy clip in the special blocks, each taken in turn.
+            EndBlocoFundo = esp & "taco/" : BlocoEspecialTipo = 2
+            For Each n In {"c1", "c2", "c3", "tacomusic/m1", "tacocomercial/k1", "tacocomercial/k2", "tacorir/r1", "tacorir/r1/r1b", "tacoabertura/a", "tacosaida/s"}
+                Clip(EndBlocoFundo & n & ".mp4")
+            Next
+            v.CarregarVideosTaco()
+            Assert.True(Threading.Tasks.Task.Run(Sub()
+                                                     v.NovaSequenciaVideoTaco()
+                                                     v.NovaSequenciaVideoTacoEsp()
+                                                 End Sub).Wait(5000))
+            Dim fundo = DirectCast(Ler(v, "EndVideo"), String()).Take(CInt(Ler(v, "NumVideos"))).Select(Function(a) Path.GetFileNameWithoutExtension(a.Split("/"c, "\"c).Last())).ToArray()
+            Assert.Equal({"6", "m1", "m1", "3"}, {CStr(fundo.Length), fundo(2), fundo(5), CStr({fundo(0), fundo(1), fundo(3)}.Distinct().Count())})
+            Assert.NotEqual(fundo(3), fundo(4))
+            Dim blocos = DirectCast(Ler(v, "EndVideoEsp2"), String()).Take(CInt(Ler(v, "NumVideosEsp2"))).Select(Function(a) Path.GetFileNameWithoutExtension(a.Split("/"c, "\"c).Last())).ToArray()
+            Assert.Equal({"12", "r1", "r1b", "FINAL", "2"}, {CStr(blocos.Length), blocos(8), blocos(9), blocos(11), CStr({blocos(1), blocos(7)}.Distinct().Count())})
         End Using
     End Sub
 

@@ -53,6 +53,23 @@ Public Class StartTests
         p.Timer8.Enabled = False
     End Sub
 
+    ' A first run: no dirplayer in config.ini, so Config opens with its own defaults; the folder typed and saved
+    ' there is read back, with no background video.
+    <Fact> Public Sub P2_PrimeiraExecucao_ConfigGravaODirplayerSemFundo()
+        Dim dirplayer = NovaInstalacao(New Dictionary(Of Integer, String) From {{3, ""}})
+        Player().AbrirEndDirPlayer()
+        Assert.Equal("", APPPath)
+        Using c As New Config
+            Assert.Equal({"Algumas alterações só terão efeito ao reiniciar o player"}, Dialogos(Sub() c.ShowDialog(), Sub(f)
+                                                                                                                   c.Endereco.Text = dirplayer.TrimEnd("\"c)
+                                                                                                                   c.Button1.PerformClick()
+                                                                                                               End Sub))
+        End Using
+        Player().AbrirEndDirPlayer()
+        Player().AbrirConfig(1)
+        Assert.Equal({dirplayer, "0", "0"}, {APPPath, File.ReadAllLines(IniPath & "/config.ini")(4), CStr(TipoFundo)})
+    End Sub
+
     ' FormSerial answered with a wrong key, then closed.
     Private Shared Sub ChaveErrada(f As Form)
         Dim s = DirectCast(f, FormSerial)

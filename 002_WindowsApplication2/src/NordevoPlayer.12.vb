@@ -386,6 +386,7 @@ Partial Public Class NordevoPlayer
             tEnd = reader.ReadLine
             tEnd = reader.ReadLine
             APPPath = reader.ReadLine
+            reader.Close()
         Catch ex As Exception
         End Try
         Try

@@ -40,7 +40,7 @@ Module Servidor
         End If
         Console.WriteLine(Partes(0) & " " & Partes(1) & " " & Estado)
         Dim Cabecalho() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 " & Estado & vbCrLf &
-            "Content-Length: " & Corpo.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+            "Content-Length: " & Corpo.Length & vbCrLf & "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf)
         Fluxo.Write(Cabecalho, 0, Cabecalho.Length)
         Fluxo.Write(Corpo, 0, Corpo.Length)
     End Sub

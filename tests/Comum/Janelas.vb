@@ -36,6 +36,7 @@ Friend Module Janelas
     ' recorded. Returns what was recorded, in order.
     Function Dialogos(acao As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
+        Dim acabou As Boolean
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
@@ -44,7 +45,9 @@ Friend Module Janelas
                                ' A dialog the program leaves undisposed would be finalized at exit, when Mono's
                                ' GDI+ is gone and its owner's layout throws.
                                GC.SuppressFinalize(f)
+                               ' A call still queued when acao has returned must not start the timer again.
                                f.BeginInvoke(New MethodInvoker(Sub()
+                                                                   If acabou Then Return
                                                                    t.Start()
                                                                    If f.GetType().Name = "MessageBoxForm" Then
                                                                        textos.Add(CStr(Ler(f, "msgbox_text")))
@@ -61,6 +64,7 @@ Friend Module Janelas
         Try
             acao()
         Finally
+            acabou = True
             t.Dispose()
         End Try
         Return textos

@@ -46,7 +46,7 @@ Public Class ConfigTests
         c.NomeEmpresa.Text = "Loja Teste"
         c.OpFundo2.Checked = True
         c.BlocoEspecialIntervalo.Text = "15"
-        c.VideoX.Text = "55"
+        c.VideoX.Text = "55" : c.VideoW.Text = "320" : c.VideoH.Text = "240" ' a video window of no size fails to paint under Mono
         c.CheckMouse.Checked = True
         c.textHoraIni7.Text = "8:5"
         c.NRitmo5.Value = 9

@@ -320,6 +320,12 @@ Namespace Global.AxWMPLib
             End Get
         End Property
 
+        ' Under Mono a sizable window set shorter than its frame gets a client area some 65,500 rows tall, past
+        ' what GDI+ can draw on, and all but its top lies off screen; there is then no background to paint.
+        Protected Overrides Sub OnPaintBackground(e As System.Windows.Forms.PaintEventArgs)
+            If Height <= Short.MaxValue Then MyBase.OnPaintBackground(e)
+        End Sub
+
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub
 

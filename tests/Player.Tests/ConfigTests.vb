@@ -46,7 +46,7 @@ Public Class ConfigTests
         c.NomeEmpresa.Text = "Loja Teste"
         c.OpFundo2.Checked = True
         c.BlocoEspecialIntervalo.Text = "15"
-        c.VideoX.Text = "55" : c.VideoW.Text = "320" : c.VideoH.Text = "240" ' a video window of no size fails to paint under Mono
+        c.VideoX.Text = "55" : c.VideoW.Text = "320" : c.VideoH.Text = "240" ' a size, so no window of no size is left open for later tests
         c.CheckMouse.Checked = True
         c.textHoraIni7.Text = "8:5"
         c.NRitmo5.Value = 9
@@ -121,6 +121,19 @@ Public Class ConfigTests
         Player().Timer5.Enabled = False
         v.Close()
         Assert.Equal(antes, cursor())
+        ' With no size saved (lines 22 and 23 blank) Mono makes the window taller than GDI+ can draw; its player still paints.
+        NovaInstalacao(New Dictionary(Of Integer, String) From {{5, "1"}})
+        Dim erros As New List(Of Exception)
+        Dim anotar As Threading.ThreadExceptionEventHandler = Sub(o, e) erros.Add(e.Exception)
+        AddHandler Application.ThreadException, anotar
+        Player().AbrirConfig()
+        For i = 1 To 20
+            Application.DoEvents() : Threading.Thread.Sleep(10)
+        Next
+        Formas.Video.WMPVideo.Refresh()
+        RemoveHandler Application.ThreadException, anotar
+        Formas.Video.Close()
+        Assert.Empty(erros)
     End Sub
 
     <Fact> Public Sub Video_BlocosRodamCadaGrupoEUmClipeSoSeEmbaralha()

@@ -58,6 +58,7 @@ Public Class StartTests
     <Fact> Public Sub P2_PrimeiraExecucao_ConfigGravaODirplayerSemFundo()
         Dim dirplayer = NovaInstalacao(New Dictionary(Of Integer, String) From {{3, ""}})
         Player().AbrirEndDirPlayer()
+        Player().AbrirConfig(1) ' as Form1_Load reads the settings before Config, leaving no background from an earlier test
         Assert.Equal("", APPPath)
         Using c As New Config
             Assert.Equal({"Algumas alterações só terão efeito ao reiniciar o player"}, Dialogos(Sub() c.ShowDialog(), Sub(f)

@@ -185,6 +185,8 @@ Public Class Video
         ' nothing to start.
         If fiArr.Length > 0 Then             'Se o Length for maior que 0 no diretório foram localizados arquivos de vídeo
             For Item = 0 To fiArr.Length - 1
+                ' EndVideo holds 101 paths, so a larger folder plays its first 101 videos.
+                If Arquivos > 100 Then Exit For
                 ' Mid from Len - 3 returns the last four characters: for "clip.wmv" (length 8) it
                 ' starts at position 5 and yields ".wmv". The start is Len - 4 for ".mpeg" and Len
                 ' - 2 for ".ts", to match those lengths.
@@ -239,6 +241,7 @@ Public Class Video
         ' were.
         If fiArr.Length > 0 Then             'Se o Length for maior que 0 no diretório foram localizados arquivos de vídeo
             For Item = 0 To fiArr.Length - 1
+                If Arquivos > 100 Then Exit For
                 If Mid(fiArr(Item).Name, Len(fiArr(Item).Name) - 3) = ".wmv" Then EForn(Arquivos) = tEnd + fiArr(Item).Name : Arquivos += 1
                 If Mid(fiArr(Item).Name, Len(fiArr(Item).Name) - 3) = ".avi" Then EForn(Arquivos) = tEnd + fiArr(Item).Name : Arquivos += 1
                 If Mid(fiArr(Item).Name, Len(fiArr(Item).Name) - 4) = ".mpeg" Then EForn(Arquivos) = tEnd + fiArr(Item).Name : Arquivos += 1
@@ -530,8 +533,9 @@ Public Class Video
     ''' commercials, plus one music clip when BlocoEspecialTipo is 2. OAT holds each slot's
     ''' commercial index and OAM its music index, with -1 for the other kind. Until every clip of a
     ''' kind has been used once, picks of that kind are unique across the whole list; after that
-    ''' they only have to differ from the last four slots, or from the last (clips of that kind - 1)
-    ''' slots when there are fewer, so that one clip always lies outside them.
+    ''' they only have to differ from the last four slots, or for commercials from the last
+    ''' (commercials - 1) slots when there are fewer, so that one clip always lies outside them. The
+    ''' four slots hold one music pick, so a single music clip is simply repeated.
     ''' </summary>
     Public Sub NovaSequenciaVideoTaco()
         Dim NoSeq As Boolean
@@ -590,8 +594,8 @@ Public Class Video
                         End If
                     Else
                         If NoSeq = True Then
-                            For Item = Arq2 - Math.Min(4, NumTacoMusic - 1) To Arq2 - 1
-                                If Item >= 0 Then
+                            For Item = Arq2 - 4 To Arq2 - 1
+                                If Item >= 0 And NumTacoMusic > 1 Then
                                     If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
@@ -624,7 +628,8 @@ Public Class Video
     ''' Builds taco special blocks into EndVideoEsp2. Each block is the first opening clip, then one
     ''' commercial, then (with BlocoEspecialTipo 2) one comedy clip and a random clip from that
     ''' comedy clip's paired folder, then the first ending clip and a "FINAL" marker. Picks follow
-    ''' the background builder's uniqueness rule, but with a seven-slot window. Blocks repeat until
+    ''' the background builder's uniqueness rule, but with a seven-slot window that holds the
+    ''' previous block's pick, so a kind with a single clip repeats it. Blocks repeat until
     ''' every commercial, and comedy clip if used, has appeared, or until the list passes 190 slots.
     ''' </summary>
     Public Sub NovaSequenciaVideoTacoEsp()
@@ -654,8 +659,8 @@ Public Class Video
                     End If
                 Else
                     If NoSeq = True Then
-                        For Item = Arq2 - Math.Min(7, NumTacoComercial - 1) To Arq2 - 1
-                            If Item >= 0 Then
+                        For Item = Arq2 - 7 To Arq2 - 1
+                            If Item >= 0 And NumTacoComercial > 1 Then
                                 If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             End If
                         Next
@@ -678,8 +683,8 @@ Public Class Video
                         End If
                     Else
                         If NoSeq = True Then
-                            For Item = Arq2 - Math.Min(7, NumTacoRir - 1) To Arq2 - 1
-                                If Item >= 0 Then
+                            For Item = Arq2 - 7 To Arq2 - 1
+                                If Item >= 0 And NumTacoRir > 1 Then
                                     If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
@@ -718,8 +723,8 @@ Public Class Video
         NumVideosEsp2 = Arq2
         If ModoDebug = True Then
             FormDebug.List1.Items.Clear()
-            For Item = 0 To NumVideos - 1
-                FormDebug.List1.Items.Add(EndVideo(Item))
+            For Item = 0 To NumVideosEsp2 - 1
+                FormDebug.List1.Items.Add(EndVideoEsp2(Item))
             Next
         End If
     End Sub

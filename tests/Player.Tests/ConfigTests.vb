@@ -169,11 +169,28 @@ Public Class ConfigTests
                                                      v.NovaSequenciaVideoTaco()
                                                      v.NovaSequenciaVideoTacoEsp()
                                                  End Sub).Wait(5000))
-            Dim fundo = DirectCast(Ler(v, "EndVideo"), String()).Take(CInt(Ler(v, "NumVideos"))).Select(Function(a) Path.GetFileNameWithoutExtension(a.Split("/"c, "\"c).Last())).ToArray()
+            Dim nomes = Function(lista As String, conta As String) DirectCast(Ler(v, lista), String()).Take(CInt(Ler(v, conta))).Select(Function(a) Path.GetFileNameWithoutExtension(a.Split("/"c, "\"c).Last())).ToArray()
+            Dim fundo = nomes("EndVideo", "NumVideos")
             Assert.Equal({"6", "m1", "m1", "3"}, {CStr(fundo.Length), fundo(2), fundo(5), CStr({fundo(0), fundo(1), fundo(3)}.Distinct().Count())})
             Assert.NotEqual(fundo(3), fundo(4))
-            Dim blocos = DirectCast(Ler(v, "EndVideoEsp2"), String()).Take(CInt(Ler(v, "NumVideosEsp2"))).Select(Function(a) Path.GetFileNameWithoutExtension(a.Split("/"c, "\"c).Last())).ToArray()
+            Dim blocos = nomes("EndVideoEsp2", "NumVideosEsp2")
             Assert.Equal({"12", "r1", "r1b", "FINAL", "2"}, {CStr(blocos.Length), blocos(8), blocos(9), blocos(11), CStr({blocos(1), blocos(7)}.Distinct().Count())})
+            ' With two clips of a kind, a repeat pick still differs from the last one: five commercials and two music
+            ' clips in the background (music at slots 2, 5, 8), two commercials and three comedy clips in the blocks.
+            For Each n In {"c4", "c5", "tacomusic/m2", "tacorir/r2", "tacorir/r2/r2b", "tacorir/r3", "tacorir/r3/r3b"}
+                Clip(EndBlocoFundo & n & ".mp4")
+            Next
+            v.CarregarVideosTaco()
+            For i = 1 To 8
+                Assert.True(Threading.Tasks.Task.Run(Sub()
+                                                         v.NovaSequenciaVideoTaco()
+                                                         v.NovaSequenciaVideoTacoEsp()
+                                                     End Sub).Wait(5000))
+                fundo = nomes("EndVideo", "NumVideos") : blocos = nomes("EndVideoEsp2", "NumVideosEsp2")
+                Assert.Equal({"9", "18"}, {CStr(fundo.Length), CStr(blocos.Length)})
+                Assert.NotEqual(fundo(5), fundo(8))
+                Assert.NotEqual(blocos(7), blocos(13))
+            Next
         End Using
     End Sub
 

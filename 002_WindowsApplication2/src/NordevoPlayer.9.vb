@@ -117,6 +117,7 @@ Partial Public Class NordevoPlayer
             CaixaCommand.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        CaixaOBD.Close()
         Return 0
     End Function
     Function SalvarLogEspecial(ByVal Tipo As Integer, Optional ByVal tMsg As String = "nada")
@@ -154,6 +155,7 @@ Partial Public Class NordevoPlayer
             CaixaCommand.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        CaixaOBD.Close()
         Return 0
     End Function
 
@@ -219,6 +221,7 @@ Partial Public Class NordevoPlayer
                 CaixaCommand.ExecuteNonQuery()
             Catch ex As Exception
             End Try
+            CaixaOBD.Close()
         End If
         Return 0
     End Function

@@ -107,12 +107,7 @@ Public Class Atualizar
         Dim cn As New SqlConnection
         Dim Prog, Mensagem As String, cm As SqlCommand
         Try
-            cn.ConnectionString _
-    = "Network Library=DBMSSOCN;" _
-    & "Data Source=203.0.113.10,1433;" _
-    & "Initial Catalog=radioesfera;" _
-    & "User ID=<DB_USER>;" _
-    & "Password=<DB_PASSWORD>"
+            cn.ConnectionString = My.Settings.ConexaoAtualizacao
             cn.Open()
         Catch ex As Exception
             Return 0
@@ -124,6 +119,8 @@ Public Class Atualizar
             cm.ExecuteNonQuery()
         Catch ex As Exception
             Return 0
+        Finally
+            cn.Close()
         End Try
         Return 1
     End Function
@@ -146,6 +143,7 @@ Public Class Atualizar
             ds.Close()
         Catch ex As Exception
         End Try
+        Conn.Close()
         Return Serial
     End Function
     Public Function FazerDwl() As Integer

@@ -5,7 +5,7 @@ Public Class FormSenhaEmergencia
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If Text1.Text = "2013" Then
+        If Text1.Text = My.Settings.SenhaEmergencia Then
             Text1.Text = ""
             Me.Close()
             Emergencia.Show()

@@ -478,16 +478,17 @@ Module Module1
         End If
         tErro = tErro.Replace("'", "")
         Try
-            nConexao.ConnectionString = "Network Library=DBMSSOCN;Data Source=203.0.113.10,1433;Initial Catalog=radioesfera;User ID=radioesfera;Password=SQL_PASSWORD_PLACEHOLDER"
+            nConexao.ConnectionString = My.Settings.ConexaoErros
             nConexao.Open()
             Dim Cmd As String = "Insert into LogsErro (Data, Serial, Erro) values (getdate(), @Serial, @Erro);"
             Dim xComando As New SqlClient.SqlCommand(Cmd, nConexao)
             xComando.Parameters.AddWithValue("@Serial", If(tSerial, ""))
             xComando.Parameters.AddWithValue("@Erro", tErro)
             xComando.ExecuteNonQuery()
-            nConexao.Close()
         Catch ex As Exception
 
+        Finally
+            nConexao.Close()
         End Try
 
         Return 1
@@ -568,7 +569,7 @@ Module Module1
             For Each obj As ManagementBaseObject In objXMLSearch.Get()
                 iOS = iOS & obj("name").ToString
                 iOS = iOS & "_" & obj("version").ToString
-                iOS = iOS & "_" & obj("CSDVersion").ToString
+                iOS = iOS & "_" & obj("CSDVersion")
                 iOS = iOS & "_" & "Nome Comp:" & obj("csname").ToString
                 iOS = iOS & "_" & "Idioma:" & obj("OSLanguage").ToString
                 iOS = iOS & "_" & "WinDir:" & obj("windowsdirectory").ToString

@@ -42,6 +42,33 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)> _
+        Public ReadOnly Property ConexaoAtualizacao() As String
+            Get
+                Return CType(Me("ConexaoAtualizacao"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)> _
+        Public ReadOnly Property ConexaoErros() As String
+            Get
+                Return CType(Me("ConexaoErros"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("2013")> _
+        Public ReadOnly Property SenhaEmergencia() As String
+            Get
+                Return CType(Me("SenhaEmergencia"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -70,8 +70,7 @@ Partial Public Class Config
             ' becomes C:\Player\dirplayer\ on the next line.
             If EndComum = "apppath" Then EndComum = My.Application.Info.DirectoryPath & "\dirplayer"
 
-            ' If the box is empty, EndComum stays empty, so the second pass writes to a bare
-            ' "config.ini", a path relative to the current directory.
+            ' If the box is empty, EndComum stays empty and the second pass is skipped.
             If Not EndComum = "" Then
                 ' Mid(s, Len(s), 1) reads the last character. Adding a missing backslash lets
                 ' "config.ini" be appended directly, so "D:\Comum" becomes "D:\Comum\".
@@ -91,6 +90,7 @@ Partial Public Class Config
         'Executa o salvamento 2 vezes, o segundo salva na Pasta comum
 
         For k = 0 To 1
+            If k = 1 And EndComum = "" Then Exit For
 
             ' Pass k = 0 writes the local file and pass k = 1 writes the shared copy. Both passes
             ' write identical content and assign the same globals.
@@ -592,10 +592,11 @@ Partial Public Class Config
 
                 ImagemFundo = ImagemPersonalizada.Text
 
-                ' Close flushes the file and is reached only if every earlier write and conversion
-                ' succeeded.
+                ' Close flushes the file. A pass that fails after the file was opened closes it in
+                ' the Catch, so the lines already written are kept.
                 s1.Close()
             Catch ex As Exception
+                If s1 IsNot Nothing Then s1.Close()
                 ' Each pass reports its own failure with the path it tried, so a bad shared folder
                 ' shows its own message while the local file is kept.
                 MsgBox("Não foi possível salvar o arquivo de configurações em: " & endconfig & " > " & ex.Message)

@@ -82,6 +82,15 @@ Public Class ConfigTests
         End Using
         Assert.Equal(escrito, File.ReadAllLines(IniPath & "/config.ini"))
         Assert.Equal(escrito, File.ReadAllLines(APPPath & "config.ini"))
+        ' A start time that is no time fails the save after every line is written; the file keeps them all.
+        Using c As New Config
+            Dialogos(Sub() c.ShowDialog(), Sub(f)
+                                                 c.textHoraIni.Text = "oito"
+                                                 c.Button1.PerformClick()
+                                             End Sub)
+        End Using
+        escrito(32) = "oito"
+        Assert.Equal(escrito, File.ReadAllLines(IniPath & "/config.ini"))
         NovaInstalacao()
         Player().AbrirConfig() ' back to a fresh installation's settings
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class NordevoPlayer
             End If
         Next
         ' Any exception, such as CDate failing on a malformed time or date, is swallowed, and
-        ' fields assigned before the failure stay in place.
+        ' the slot's name is cleared so that it never plays.
         Try
             ' The file is checked only here, at scheduling time; if it is missing, no name, path
             ' or time is written for this slot.
@@ -42,6 +42,7 @@ Partial Public Class NordevoPlayer
                 End If
             End If
         Catch ex As Exception
+            EspecialShopping(I) = ""
         End Try
         ' Runs whether or not the slot was filled, so the index moves on even when the file is
         ' missing.
@@ -151,6 +152,7 @@ Partial Public Class NordevoPlayer
                 EspecialShoppingDia(I) = tData + 10
             End If
         Catch ex As Exception
+            EspecialShopping(I) = ""
         End Try
         EspecialShoppingAtivo(I) = True
         I = I + 1
@@ -178,7 +180,7 @@ Partial Public Class NordevoPlayer
                                     ' example, 22:00 fires at any check from 22:00:00 to 22:00:59.
                                     ' If no check runs in that minute, the item is skipped for the
                                     ' day, because the window does not reopen until tomorrow.
-                                    If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 1, EspecialShoppingHora(J)).TimeOfDay) Then
+                                    If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < EspecialShoppingHora(J).TimeOfDay + TimeSpan.FromMinutes(1)) Then
                                         AdicionarMusicaEspecial(EspecialShopping(J), EspecialShoppingEnd(J))
                                         ' Stamping Now marks the slot as played today, so later
                                         ' checks within the same minute do not queue it again.
@@ -227,7 +229,7 @@ Partial Public Class NordevoPlayer
                             If tFalta Then
                                 If IsDate(EspecialShoppingUlt(J)) Then
                                     If EspecialShoppingUlt(J).Date <> Now.Date Then
-                                        If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 1, EspecialShoppingHora(J)).TimeOfDay) Then
+                                        If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < EspecialShoppingHora(J).TimeOfDay + TimeSpan.FromMinutes(1)) Then
                                             AdicionarMusicaEspecial(EspecialShopping(J), EspecialShoppingEnd(J))
                                             EspecialShoppingUlt(J) = Now
                                             MusicaAvancar()
@@ -241,7 +243,7 @@ Partial Public Class NordevoPlayer
                             If EspecialShoppingDia(J) = 3 Then
                                 If IsDate(EspecialShoppingUlt(J)) Then
                                     If EspecialShoppingUlt(J).Date <> Now.Date Then
-                                        If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 1, EspecialShoppingHora(J)).TimeOfDay) Then
+                                        If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < EspecialShoppingHora(J).TimeOfDay + TimeSpan.FromMinutes(1)) Then
                                             AdicionarMusicaEspecial(EspecialShopping(J), EspecialShoppingEnd(J))
                                             EspecialShoppingUlt(J) = Now
                                             MusicaAvancar()
@@ -254,7 +256,7 @@ Partial Public Class NordevoPlayer
                                 If ((Now.DayOfWeek = DayOfWeek.Sunday) And (EspecialShoppingDia(J) = 1)) Or ((Now.DayOfWeek <> DayOfWeek.Sunday) And (EspecialShoppingDia(J) = 0)) Then
                                     If IsDate(EspecialShoppingUlt(J)) Then
                                         If EspecialShoppingUlt(J).Date <> Now.Date Then
-                                            If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 1, EspecialShoppingHora(J)).TimeOfDay) Then
+                                            If (Now.TimeOfDay >= EspecialShoppingHora(J).TimeOfDay) And (Now.TimeOfDay < EspecialShoppingHora(J).TimeOfDay + TimeSpan.FromMinutes(1)) Then
                                                 AdicionarMusicaEspecial(EspecialShopping(J), EspecialShoppingEnd(J))
                                                 EspecialShoppingUlt(J) = Now
                                                 MusicaAvancar()
@@ -287,7 +289,7 @@ Partial Public Class NordevoPlayer
                         If VinhetaFixaUlt(J).Date <> Now.Date Then
                             ' A 20-minute window: 10:00 accepts checks from 10:00:00 up to
                             ' 10:19:59, far wider than the one-minute window for shopping items.
-                            If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 20, VinhetaFixaHora(J)).TimeOfDay) Then
+                            If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < VinhetaFixaHora(J).TimeOfDay + TimeSpan.FromMinutes(20)) Then
                                 PosVinhetaFixa = J
                                 ' Exit Sub stops at the lowest due index, so when windows overlap,
                                 ' earlier slots take precedence.
@@ -305,7 +307,7 @@ Partial Public Class NordevoPlayer
                     If tPodeTocarHoje Then
                         If IsDate(VinhetaFixaUlt(J)) Then
                             If VinhetaFixaUlt(J).Date <> Now.Date Then
-                                If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 20, VinhetaFixaHora(J)).TimeOfDay) Then
+                                If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < VinhetaFixaHora(J).TimeOfDay + TimeSpan.FromMinutes(20)) Then
                                     PosVinhetaFixa = J
                                     Exit Sub
                                 End If
@@ -316,7 +318,7 @@ Partial Public Class NordevoPlayer
                     If Now.DayOfWeek = DayOfWeek.Sunday Then
                         If IsDate(VinhetaFixaUlt(J)) Then
                             If VinhetaFixaUlt(J).Date <> Now.Date Then
-                                If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < DateAdd(DateInterval.Minute, 20, VinhetaFixaHora(J)).TimeOfDay) Then
+                                If (Now.TimeOfDay >= VinhetaFixaHora(J).TimeOfDay) And (Now.TimeOfDay < VinhetaFixaHora(J).TimeOfDay + TimeSpan.FromMinutes(20)) Then
                                     PosVinhetaFixa = J
                                     Exit Sub
                                 End If

@@ -140,21 +140,21 @@ Partial Public Class NordevoPlayer
             ' directory.
             If APPPath = "apppath" Then APPPath = My.Application.Info.DirectoryPath & "\dirplayer"
             If APPPath <> "" Then
-                ' Each non-blank folder path gets a trailing backslash if the Mid test fails and
-                ' is then passed through ChecarEnds; blank paths are left blank.
-                If Mid(APPPath, Len(APPPath) - 1, 1) <> "\" Then APPPath = APPPath & "\"
+                ' Each non-blank folder path gets a trailing backslash if it lacks one and is
+                ' then passed through ChecarEnds; blank paths are left blank.
+                If Mid(APPPath, Len(APPPath), 1) <> "\" Then APPPath = APPPath & "\"
                 APPPath = ChecarEnds(APPPath)
             End If
             If EndBlocoFundo <> "" Then
-                If Mid(EndBlocoFundo, Len(EndBlocoFundo) - 1, 1) <> "\" Then EndBlocoFundo = EndBlocoFundo & "\"
+                If Mid(EndBlocoFundo, Len(EndBlocoFundo), 1) <> "\" Then EndBlocoFundo = EndBlocoFundo & "\"
                 EndBlocoFundo = ChecarEnds(EndBlocoFundo)
             End If
             If EndBlocoEspecial <> "" Then
-                If Mid(EndBlocoEspecial, Len(EndBlocoEspecial) - 1, 1) <> "\" Then EndBlocoEspecial = EndBlocoEspecial & "\"
+                If Mid(EndBlocoEspecial, Len(EndBlocoEspecial), 1) <> "\" Then EndBlocoEspecial = EndBlocoEspecial & "\"
                 EndBlocoEspecial = ChecarEnds(EndBlocoEspecial)
             End If
             If EndVinheta <> "" Then
-                If Mid(EndVinheta, Len(EndVinheta) - 1, 1) <> "\" Then EndVinheta = EndVinheta & "\"
+                If Mid(EndVinheta, Len(EndVinheta), 1) <> "\" Then EndVinheta = EndVinheta & "\"
                 EndVinheta = ChecarEnds(EndVinheta)
             End If
             ' The crossfade time comes from the fourth config line, read earlier into CrossFade.

@@ -275,6 +275,7 @@ Partial Public Class NordevoPlayer
                     End If
                 End If
             Loop
+            FileReader.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -401,8 +402,8 @@ Partial Public Class NordevoPlayer
         Next
 
         ' Fewer than 5 songs, or a corrupt file, opens the update dialog with OpTipoAtu = 1. On
-        ' success the config is reapplied and loading starts over recursively. On failure the user
-        ' is told and the program ends.
+        ' success the config is reapplied and loading starts over recursively, and that load's
+        ' jukebox pool stands. On failure the user is told and the program ends.
         If Erro < 5 Then
             OpConcluido = False
             OpTipoAtu = 1
@@ -410,7 +411,7 @@ Partial Public Class NordevoPlayer
             If OpConcluido = True Then
                 AbrirConfig(1)
                 AplicarConfig()
-                CarregarMusicas()
+                Return CarregarMusicas()
             Else
                 MsgBox("Não foi possivel fazer o download do Acervo. Abra o Nordevo Player novamente,  ou entre em contato com  o suporte da Radio Nordevo: (21) 5555-0100", MsgBoxStyle.Exclamation, "Nordevo Player")
                 Me.Close()
@@ -443,9 +444,6 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Public Function ChecarNovasVinhetas() As Boolean
         Dim Rows(2048) As String
-        VHNum = 0
-        VHNumGrupo = 0
-        VHBlocoNum = 0
         Dim NumLinha As Integer = 0
         Try
             Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)

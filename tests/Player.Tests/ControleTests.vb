@@ -68,6 +68,14 @@ Public Class ControleTests
             sugeridas.AddRange(File.ReadAllText(dir & "jukebox.rer").Split(";"c).Skip(21).Take(15).Where(Function(c, j) j Mod 3 = 0).Select(Function(c) CInt(c)))
         Next
         Assert.Equal(Enumerable.Range(102, 19), sugeridas.Distinct().OrderBy(Function(c) c))
+        ' A catalogue of fewer than 5 songs is downloaded again on load: the pool is the new one's.
+        Acervo(dir, 2, "9")
+        Dialogos(Sub() Player().CarregarMusicas(0), Sub(f)
+                                                        Acervo(dir, 20, "9")
+                                                        OpConcluido = True
+                                                        f.Close()
+                                                    End Sub)
+        Assert.Equal(20, CInt(Ler(Player(), "JukeBoxN")))
     End Sub
 
     <Fact> Public Sub ModoQualidade_ListasContagensDuploCliqueEBotoes()

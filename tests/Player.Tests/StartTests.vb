@@ -21,6 +21,7 @@ Public Class StartTests
         File.WriteAllText(dirplayer & "mre/0000101.mre", "")
         File.WriteAllText(dirplayer & "mre/0000102.mre", "")
         Acervo(dirplayer, 5, artista:="Canção")
+        File.WriteAllText(dirplayer & "pl.rdb", "01/01/20 01/01/30 verao" & vbCrLf)
         Liberar()
         APPPath = ""
         Dim p = Player()
@@ -36,6 +37,8 @@ Public Class StartTests
         p.ChecarDwlMusicas()
 
         Assert.True(File.Exists(dirplayer & "backupbanco/radioesfera.mdb"))
+        Assert.Equal(dirplayer & "verao", CType(Ler(p, "Playlist"), String())(1))
+        File.WriteAllText(dirplayer & "pl.rdb", "") ' as the companion program writes it again
         Dim tags = CType(Ler(p, "Tags"), String(,))
         Assert.Equal({"105", "Canção 5", "Musica 5", "105", "7,5"}, {tags(5, 0), tags(5, 1), tags(5, 3), tags(5, 18), tags(5, 33)})
         Assert.Equal("", tags(6, 0))

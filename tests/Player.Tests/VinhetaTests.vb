@@ -74,6 +74,12 @@ Public Class VinhetaTests
         Assert.Equal({"Oferta COD:43.", "Promo COD:42."}, {t(2), t(5)}.OrderBy(Function(x) x))
         ' The list was read again after the last block; its calls are not counted twice.
         Assert.Equal(1, VHChamadasNum)
+        ' The next round's first jingle finds the same publication: the list stays loaded.
+        Enfileirar(4, 4, 0.2)
+        Player().MusicaTocar()
+        Player().MusicaTocar()
+        Assert.Equal("Promo COD:42.", NomeVinheta)
+        Assert.Equal({2, 1, 1}, {VHNum, VHNumGrupo, VHBlocoNum})
     End Sub
 
     <Fact> Public Sub VHtxt_DatasArquivoSeriaisGruposBlocosChamadasEHorarios()

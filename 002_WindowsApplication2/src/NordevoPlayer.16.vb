@@ -623,7 +623,7 @@ Partial Public Class NordevoPlayer
     ''' <summary>
     ''' Runs remote commands from .cre files in the controle folder. The first line of a file names
     ''' the action and the second line carries a value for "ritmo" and "volume". Each file is
-    ''' deleted after its command runs, including commands that are not recognised.
+    ''' deleted as its command starts, including commands that are not recognised.
     ''' </summary>
     Private Sub Timer10_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer10.Tick
         Dim MArquivo As String
@@ -641,10 +641,12 @@ Partial Public Class NordevoPlayer
                     MArquivo = APPPath + "\controle\" & fileList(Txt1).Name
                     Dim sr As New IO.StreamReader(MArquivo)
                     ' The reader is closed before the file is used, so IO.File.Delete can remove
-                    ' the file afterwards.
+                    ' the file before its command runs: a command that throws does not come back
+                    ' on every tick, and the files after it run on the next.
                     MStr1 = sr.ReadLine
                     MStr2 = sr.ReadLine
                     sr.Close()
+                    IO.File.Delete(MArquivo)
                     Select Case MStr1
                         Case "aprovado"
                             MusicaAprovar()
@@ -681,9 +683,6 @@ Partial Public Class NordevoPlayer
                             PainelVolume.Visible = True
                             TimerVol.Enabled = True
                     End Select
-                    ' If a command throws before this line, the loop stops and the file stays in
-                    ' the folder, so it runs again on the next tick.
-                    IO.File.Delete(MArquivo)
                 Next Txt1
             End If
         Catch ex As Exception

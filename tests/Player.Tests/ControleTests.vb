@@ -23,6 +23,13 @@ Public Class ControleTests
         Assert.True(Player().Timer2.Enabled)
         Assert.Equal(30, Player().BVolume.Value)
         Assert.True(Player().TimerVol.Enabled)
+        ' A command that fails goes too, and the files after it still run.
+        File.WriteAllText(dir & "controle\a.cre", "ritmo" & vbCrLf & "rápido" & vbCrLf)
+        File.WriteAllText(dir & "controle\b.cre", "volume" & vbCrLf & "0,5" & vbCrLf)
+        Evento(Player(), "Timer10_Tick")
+        Evento(Player(), "Timer10_Tick")
+        Assert.Empty(Directory.GetFiles(dir & "controle"))
+        Assert.Equal(50, Player().BVolume.Value)
     End Sub
 
     <Fact> Public Sub ModoRadio_MostraAsProximasEGravaOSdfDaFila()

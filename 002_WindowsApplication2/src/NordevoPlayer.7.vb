@@ -11,6 +11,8 @@ Partial Public Class NordevoPlayer
         If GirarInfo = 1 Then Exit Sub
         Dim Copiartemp As String
         Dim cont, cont2 As Integer
+        ' Rows 2 and 3 share one pace and position: both read them as the tick found them.
+        Dim Dur2 As Integer = EfeitoLabelArtistaDur2, Pos2 As Integer = EfeitoLabelArtistaPos2
         ' Names of 13 characters or fewer are left unchanged and do not advance the counter.
         If Len(NomeArtista(0)) > EfeitoLabelArtistaChar Then
             If EfeitoLabelArtistaDur > 4 Then
@@ -65,22 +67,22 @@ Partial Public Class NordevoPlayer
         End If
         If EfeitoLabelArtista3 Then
             If Len(NomeArtista(2)) > EfeitoLabelArtistaChar2 Then
-                If EfeitoLabelArtistaDur2 > 3 Then
+                If Dur2 > 3 Then
                     EfeitoLabelArtistaDur2 = 1
                     Copiartemp = ""
-                    If EfeitoLabelArtistaPos2 > Len(NomeArtista(2)) + EfeitoLabelArtistaChar2 + 1 Then EfeitoLabelArtistaPos2 = 1
-                    If EfeitoLabelArtistaPos2 > Len(NomeArtista(2)) Then
+                    If Pos2 > Len(NomeArtista(2)) + EfeitoLabelArtistaChar2 + 1 Then Pos2 = 1
+                    If Pos2 > Len(NomeArtista(2)) Then
                         cont2 = 1
-                        For cont = 1 To (Len(NomeArtista(2)) + EfeitoLabelArtistaChar2) - EfeitoLabelArtistaPos2
+                        For cont = 1 To (Len(NomeArtista(2)) + EfeitoLabelArtistaChar2) - Pos2
                             Copiartemp = Copiartemp & "  "
                         Next cont
                     Else
-                        cont2 = EfeitoLabelArtistaPos2
+                        cont2 = Pos2
                     End If
                     LabelArtista3.Text = Copiartemp & Mid(NomeArtista(2), cont2)
-                    EfeitoLabelArtistaPos2 += 1
+                    EfeitoLabelArtistaPos2 = Pos2 + 1
                 Else
-                    EfeitoLabelArtistaDur2 += 1
+                    EfeitoLabelArtistaDur2 = Dur2 + 1
                 End If
             End If
         End If
@@ -90,6 +92,8 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Public Sub GirarLabels02()
         If GirarInfo = 1 Then Exit Sub
+        ' The second and third pairs share one pace: both read it as the tick found it.
+        Dim Dur2 As Integer = EfeitoLabelArtistaDur2
         ' Only labels wider than these pixel limits move; narrower ones keep their Left.
         If (LabelArtista.Width > 103) Or (LabelMusica.Width > 143) Then
             If EfeitoLabelArtistaDur > 4 Then
@@ -144,9 +148,9 @@ Partial Public Class NordevoPlayer
                 EfeitoLabelArtistaDur2 += 1
             End If
         End If
-        ' Mirrors the block above for the third pair and draws on the same shared counter.
+        ' Mirrors the block above for the third pair and steps on the same ticks.
         If (LabelArtista3.Width > 143) Or (LabelMusica3.Width > 143) Then
-            If EfeitoLabelArtistaDur2 > 3 Then
+            If Dur2 > 3 Then
                 EfeitoLabelArtistaDur2 = 1
                 If EfeitoLabelArtista3 Then
                     If LabelArtista3.Width > 143 Then
@@ -170,7 +174,7 @@ Partial Public Class NordevoPlayer
                     End If
                 End If
             Else
-                EfeitoLabelArtistaDur2 += 1
+                EfeitoLabelArtistaDur2 = Dur2 + 1
             End If
         End If
     End Sub

@@ -693,6 +693,17 @@ Partial Public Class NordevoPlayer
                                     ZPlayer.SetPlayerVolume(0, 0)
                                     i = 2
                                     ZPlayer.StartPlayback()
+
+                                    If MusicaData > CDate("01/02/2018") Then
+                                        If MusicaData < Now Then
+                                            Dim dteDuracao As Decimal
+                                            dteDuracao = DateDiff("s", MusicaData, Now)
+                                            Dim xPos As libZPlay.TStreamTime
+                                            xPos.sec = Convert.ToUInt32(dteDuracao)
+                                            ZPlayer.Seek(libZPlay.TTimeFormat.tfSecond, xPos, libZPlay.TSeekMethod.smFromBeginning)
+                                        End If
+                                    End If
+
                                     i = 3
                                     CanalAtual = 0
                                     TempoCrossAtual = TempoCross

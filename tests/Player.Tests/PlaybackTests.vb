@@ -221,6 +221,25 @@ Public Class PlaybackTests
             Assert.True(Ate(Function() f.LabelDur.Text <> "", 3))
             Assert.Matches("^-0:(19|20)$", f.LabelDur.Text)
             Assert.Contains(f.LabelData.Text, {Format(Now.AddSeconds(-2), "dd/MM | HH:mm"), Format(Now, "dd/MM | HH:mm")})
+            ' Rows 2 and 3, both long and both under the mouse, scroll together, a step every fourth
+            ' tick: by text (GirarLabels01) and by position (GirarLabels02, Timer4's).
+            Dim nome = "GUNS N' ROSES AND A VERY LONG GUEST LIST"
+            Gravar(f, "NomeArtista", New String() {"", nome, nome})
+            Gravar(f, "EfeitoLabelArtista2", True) : Gravar(f, "EfeitoLabelArtista3", True)
+            Gravar(f, "EfeitoLabelArtistaDur2", 0) : Gravar(f, "EfeitoLabelArtistaPos2", 1)
+            For i = 1 To 9
+                f.GirarLabels01()
+            Next
+            Assert.Equal({Mid(nome, 2), Mid(nome, 2)}, {f.LabelArtista2.Text, f.LabelArtista3.Text})
+            For Each l In {f.LabelArtista2, f.LabelMusica2, f.LabelArtista3, f.LabelMusica3}
+                l.Text = nome
+                l.Left = 100
+            Next
+            Gravar(f, "EfeitoLabelArtistaDur2", 0)
+            For i = 1 To 9
+                f.GirarLabels02()
+            Next
+            Assert.Equal({94, 94, 94, 94}, {f.LabelArtista2.Left, f.LabelMusica2.Left, f.LabelArtista3.Left, f.LabelMusica3.Left})
         End Using
     End Sub
 
@@ -235,6 +254,14 @@ Public Class PlaybackTests
             Assert.Equal({103L, 5, 7L}, {Ler(f, "MusicaTocando"), Ler(f, "MusicaTocandoRitmo"), Ler(f, "PosMusica")})
             Assert.InRange(Canal(f, 0).Posicao, 11, 13)
             Assert.Equal({"0|103|5"}, Logs("Tipo, Musica, Ritmo"))
+            ' Crossfaded in on either channel, a marked song joins in progress too.
+            Enfileirar(8, 4, 30, 5, "_" & Format(Now.AddSeconds(-15), "dd,MM,yyyy HH;mm;ss"))
+            f.MusicaTocar()
+            Assert.InRange(Canal(f, 1).Posicao, 14, 16)
+            Enfileirar(9, 5, 30, 5, "_" & Format(Now.AddSeconds(-18), "dd,MM,yyyy HH;mm;ss"))
+            f.MusicaTocar()
+            Assert.Equal(0, Ler(f, "CanalAtual"))
+            Assert.InRange(Canal(f, 0).Posicao, 17, 19)
         End Using
     End Sub
 

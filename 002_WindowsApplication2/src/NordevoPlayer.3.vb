@@ -500,7 +500,7 @@ OKBanco:
             If TotalTempVinhetas > 0 Then
                 Dim v As Integer
 
-                For v = 0 To TotalTempVinhetas
+                For v = 0 To TotalTempVinhetas - 1
                     ProcessarTags(VinhetaFixa(v), 0)
                 Next
 

@@ -346,6 +346,8 @@ Partial Public Class NordevoPlayer
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, 94, 31)
+        AlbumNg.Dispose()
+        AlbumFim.Dispose()
 
 
     End Sub
@@ -371,6 +373,8 @@ Partial Public Class NordevoPlayer
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
+        AlbumNg.Dispose()
+        AlbumFim.Dispose()
 
 
     End Sub
@@ -396,6 +400,8 @@ Partial Public Class NordevoPlayer
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
+        AlbumNg.Dispose()
+        AlbumFim.Dispose()
 
     End Sub
 

@@ -40,7 +40,7 @@ Partial Public Class NordevoPlayer
         ' loop ends once every block has been turned into one row.
         Do While vSeq < 101 And Not vTerminei 'enquanto não tiver 100 vinhetas receber mais
             If vGrupo < VHBlocoNum Then
-                For vGrupoVH = 0 To VHBlocoNumVH(vGrupo)
+                For vGrupoVH = 0 To VHBlocoNumVH(vGrupo) - 1
                     ' Type 1 means the slot holds a jingle code directly; any other type holds a
                     ' group code, from which a jingle is drawn at random.
                     If VHBlocoTipo(vGrupo, vGrupoVH) = 1 Then
@@ -48,8 +48,10 @@ Partial Public Class NordevoPlayer
                     Else
                         vCodBloco = VHBloco(vGrupo, vGrupoVH)
                         vPosGrupo = -1
+                        vCod = 0
                         ' Linear search for the group; setting j past the end stops the For at the
-                        ' first match, and vPosGrupo stays -1 if none is found.
+                        ' first match. If none is found, vPosGrupo stays -1 and vCod 0, a code no
+                        ' jingle has, so the slot becomes "NADA".
                         For j = 0 To VHNumGrupo - 1
                             If VHCodGrupo(j) = vCodBloco Then
                                 vPosGrupo = j
@@ -251,6 +253,8 @@ Partial Public Class NordevoPlayer
             Next
         Next
         e.Graphics.DrawImage(bmp1, 0, 0, Espelho2.Width, 31)
+        bmp.Dispose()
+        bmp1.Dispose()
 
     End Sub
 
@@ -269,6 +273,8 @@ Partial Public Class NordevoPlayer
             Next
         Next
         e.Graphics.DrawImage(bmp1, 0, 0, Espelho3.Width, 31)
+        bmp.Dispose()
+        bmp1.Dispose()
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick

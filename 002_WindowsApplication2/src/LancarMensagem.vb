@@ -268,10 +268,14 @@ Public Class LancarMensagem
             ' recording is in progress.
             TextArqGravado.Text = ""
             ' The alias capture is shared with CmdFimGravacao. MCI errors come back as return
-            ' codes rather than exceptions, so the Catch covers only exceptions from the call
-            ' itself.
+            ' codes rather than exceptions; a record that fails is told and nothing shows as recording.
             Dim returnValue As Integer = mciSendString("open new type waveaudio alias capture", Nothing, 0, 0)
             returnValue = mciSendString("record capture", Nothing, 0, 0)
+            If returnValue <> 0 Then
+                Button1.Enabled = False
+                MsgBox("Erro ao gravar", MsgBoxStyle.Critical, "Gravar Chamada")
+                Exit Sub
+            End If
             LabelGravando.Visible = True
             LabelGravarOK.Visible = False
             CmdGravar.Enabled = False
@@ -301,13 +305,16 @@ Public Class LancarMensagem
             NomeGravacao = NomeGravacao & "\" & LData & ".wav"
             ' The path is quoted so that folders with spaces reach MCI as one argument.
             returnValue = mciSendString("save capture """ & NomeGravacao & """", Nothing, 0, 0)
+            ' A save that fails leaves no path, so nothing can be launched.
+            If returnValue <> 0 Then NomeGravacao = ""
             ' Closing releases the alias so the next GRAVAR can open capture again.
             returnValue = mciSendString("close capture", Nothing, 0, 0)
             LabelGravando.Visible = False
-            LabelGravarOK.Visible = True
+            LabelGravarOK.Visible = NomeGravacao <> ""
             CmdGravar.Enabled = True
             CmdFimGravacao.Enabled = False
-            Button1.Enabled = True
+            Button1.Enabled = NomeGravacao <> ""
+            If NomeGravacao = "" Then MsgBox("Erro ao gravar", MsgBoxStyle.Critical, "Gravar Chamada")
             ' Button1_Click reads this path for type "2" entries.
             TextArqGravado.Text = NomeGravacao
         Catch ex As Exception
@@ -323,11 +330,11 @@ Public Class LancarMensagem
         Dim ShortPth As String
 
         ' Passes a buffer of 260 spaces to the ANSI API. A zero result becomes vbNullString, and
-        ' otherwise the trailing spaces are trimmed.
+        ' otherwise the path is cut at the length the API returns, before its closing null.
         ShortPth = Space(260)
         lResult = OSGetShortPathName(LngPth, ShortPth, 260)
         If lResult <> 0 Then
-            GetShortPathName = Trim(ShortPth)
+            GetShortPathName = Trim(Mid(ShortPth, 1, lResult))
         Else
             GetShortPathName = vbNullString
         End If

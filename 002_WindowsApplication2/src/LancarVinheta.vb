@@ -7,13 +7,13 @@ Public Class LancarVinheta
             If _Fi.Length > 0 Then
                 Dim c As Integer
                 For c = 0 To _Fi.Length - 1
-                    ' Mid from Len-3 takes the last four characters, e.g. "abertura.mp3" has 12
-                    ' characters, so Mid from 9 gives ".mp3".
-                    If Mid(_Fi(c).Name, Len(_Fi(c).Name) - 3) = ".mp3" Or Mid(_Fi(c).Name, Len(_Fi(c).Name) - 3) = ".wav" Then ListVinhetas.Items.Add(_Fi(c).Name)
+                    ' Strings.Right takes the last four characters, e.g. ".mp3" of "abertura.mp3"
+                    ' or of "ABERTURA.MP3"; a shorter name is taken whole and is not listed.
+                    If LCase(Strings.Right(_Fi(c).Name, 4)) = ".mp3" Or LCase(Strings.Right(_Fi(c).Name, 4)) = ".wav" Then ListVinhetas.Items.Add(_Fi(c).Name)
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox("Erro ao ler a pasta de vinhetas: " & ex.Message, MsgBoxStyle.Exclamation, "Vinhetas")
         End Try
     End Sub
 
@@ -44,10 +44,9 @@ Public Class LancarVinheta
         NumMusicaEspecial(NumEspecial + 1) = 1
         MusicaEspecialEnd(NumEspecial + 1, 1) = tEnd
 
-        ' The refresh runs before NumEspecial is incremented, so the new entry appears only on the
-        ' next timer tick.
-        AtualizarDisplayEsp()
+        ' NumEspecial is raised before the refresh, so the new entry shows at once.
         NumEspecial = NumEspecial + 1
+        AtualizarDisplayEsp()
     End Sub
 
     Private Sub ListVinhetas_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListVinhetas.DoubleClick

@@ -293,7 +293,7 @@ Public Class Especial
 
                 ' Only slots 0 to 9 have buttons, so an eleventh entry in slot 10 is stored but
                 ' never shown. These buttons are set only after the whole file is read without an
-                ' exception; the Catch below discards any error.
+                ' exception; the Catch below tells the user of any error.
                 If VHMsg(0) <> "" Then
                     ButtonVH1.Text = VHMsg(0)
                     ButtonVH1.Visible = True
@@ -339,17 +339,17 @@ Public Class Especial
             End If
 
         Catch ex As Exception
-
+            MsgBox("Erro ao ler " & DiretorioS & " - " & ex.Message, MsgBoxStyle.Exclamation, "Especial")
         End Try
 
         Try
 
-            ' For each code in VHChamadas, scans VHCod from 0 to VHNum inclusive and adds every
-            ' matching VHNome. A code that matches several entries adds several items. The Tag
-            ' stores index j so a double-click can find the file in VHArquivo.
+            ' For each code in VHChamadas, scans the VHNum loaded jingles and adds every matching
+            ' VHNome. A code that matches several entries adds several items. The Tag stores index
+            ' j so a double-click can find the file in VHArquivo.
             For i = 0 To VHChamadasNum - 1
 
-                For j = 0 To VHNum
+                For j = 0 To VHNum - 1
 
                     If VHCod(j) = VHChamadas(i) Then
 
@@ -421,16 +421,15 @@ Public Class Especial
 
     ''' <summary>
     ''' Appends one jingle at queue position NumEspecial + 1, with its file path in sub-slot 1 and a
-    ''' file count of 1. The display refresh runs before NumEspecial grows, so the new row stays
-    ''' blank until the next Timer1 tick.
+    ''' file count of 1. NumEspecial grows before the display refresh, so the new row shows at once.
     ''' </summary>
     Public Sub AdicionarVinheta(ByVal tEnd As String, ByVal tNome As String)
 
         MusicaEspecial(NumEspecial + 1) = tNome
         NumMusicaEspecial(NumEspecial + 1) = 1
         MusicaEspecialEnd(NumEspecial + 1, 1) = tEnd
-        AtualizarDisplayEsp()
         NumEspecial = NumEspecial + 1
+        AtualizarDisplayEsp()
 
 
     End Sub

@@ -174,6 +174,12 @@ Public Class VinhetaTests
             Assert.EndsWith("VH\promo.wav", Player().WMP3.URL)
             Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, Player().WMP3.playState)
         End Using
+        ' VH.txt read again after the jingle's end date: it is no longer offered.
+        VH(app, "1;Promo;-;01/01/2000;promo.wav;42;-;-;", "==@FIM@==", "==@FIM@==", "==@FIM@==", "1;", "==@FIM@==")
+        Player().CarregarVinhetasNovo()
+        Using esp = AbrirEspecial(app)
+            Assert.Empty(esp.ListVinhetas.Items)
+        End Using
     End Sub
 
     <Fact> Public Sub ChamadasTxt_TiposCamposObrigatoriosEOnzePresets()

@@ -251,6 +251,7 @@ L1:
         Catch ErroObjCommand
             tMsg = "Erro ao autenticar no banco de dados"
             Call EnviarErro(AutSerial, "Zerar Contagem - Logs: " & tMsg & " > " & ErroObjCommand.Message)
+            ObjConexaoBanco.Close()
             Return 0
         End Try
 
@@ -368,7 +369,7 @@ L1:
         tErro = tErro.Replace("'", "")
 
         Try
-            ConnectionDB.ConnectionString = "Network Library=DBMSSOCN;Data Source=203.0.113.10,1433;Initial Catalog=telterel;User ID=<user>;Password=<password>"
+            ConnectionDB.ConnectionString = My.Settings.ConexaoLogsErro
             ConnectionDB.Open()
 
             CommandSQLBanco = "Insert into LogsErro (Data, Serial, Erro) values (getdate(), @Serial, @Erro);"
@@ -380,7 +381,7 @@ L1:
             ConnectionDB.Close()
 
         Catch ErrGravarObs As Exception
-
+            ConnectionDB.Close()
         End Try
 
 
@@ -404,7 +405,7 @@ L1:
         tErro = tErro.Replace("'", "")
 
         Try
-            ConnectionDB.ConnectionString = "Network Library=DBMSSOCN;Data Source=203.0.113.10,1433;Initial Catalog=telterel;User ID=<user>;Password=<password>"
+            ConnectionDB.ConnectionString = My.Settings.ConexaoLogsErro
             ConnectionDB.Open()
 
             CommandSQLBanco = "Insert into LogsErroDwlMusica (Data, Serial, Erro) values (getdate(), @Serial, @Erro);"
@@ -416,7 +417,7 @@ L1:
             ConnectionDB.Close()
 
         Catch ErrGravarObs As Exception
-
+            ConnectionDB.Close()
         End Try
 
 
@@ -485,6 +486,10 @@ L1:
 
     End Function
 
-    Public Const ConexaoServidor As String = "Network Library=DBMSSOCN;Data Source=logs-db.example,1433;Initial Catalog=TelteRelLogs;User ID=<user>;Password=<password>"
+    Public ReadOnly Property ConexaoServidor As String
+        Get
+            Return My.Settings.ConexaoServidor
+        End Get
+    End Property
 
 End Module

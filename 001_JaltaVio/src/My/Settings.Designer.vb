@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)> _
+        Public ReadOnly Property ConexaoLogsErro() As String
+            Get
+                Return CType(Me("ConexaoLogsErro"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)> _
+        Public ReadOnly Property ConexaoServidor() As String
+            Get
+                Return CType(Me("ConexaoServidor"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

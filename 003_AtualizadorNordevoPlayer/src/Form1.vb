@@ -408,6 +408,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        If List1.SelectedItem Is Nothing Then Exit Sub
         Button1.Enabled = False
         List1.Enabled = False
 
@@ -448,15 +449,18 @@ Public Class Form1
 
         For Each oProcessa In oProcessas
             oProcessa.Kill()
+            oProcessa.WaitForExit()
         Next
         oProcessas2 = Process.GetProcessesByName("Nordevo Player")
         For Each oProcessa2 In oProcessas2
             oProcessa2.Kill()
+            oProcessa2.WaitForExit()
         Next
 
         oProcessas3 = Process.GetProcessesByName("JaltaVio")
         For Each oProcessaNordevo In oProcessas3
             oProcessaNordevo.Kill()
+            oProcessaNordevo.WaitForExit()
         Next
 
 

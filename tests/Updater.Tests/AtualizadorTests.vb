@@ -40,6 +40,20 @@ Public Class AtualizadorTests
                 End Sub)
     End Sub
 
+    <Fact> Public Sub Button1_SemInstalacaoEncontradaNaoAtualizaNada()
+        Dim f = NovoForm()
+        Try
+            f.Show()
+            ' As Button2_Click leaves the form when the scan finds no installation: an empty list and the update button shown.
+            f.List1.Visible = True
+            f.Button1.Visible = True
+            f.Button1.PerformClick()
+            Assert.True(f.Button1.Enabled AndAlso f.List1.Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact> Public Sub ChecarEnds_TiraABarraFinalEPoeODriveDaInstalacao()
         Dim f = NovoForm()
         Try

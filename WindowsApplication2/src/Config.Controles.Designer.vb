@@ -1,6 +1,84 @@
 Partial Class Config
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents NomeEmpresa As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents List1 As System.Windows.Forms.ListBox
+    Friend WithEvents Skin As WindowsApplication2.MyPanel
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Endereco As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents CrossFade As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents BlocoFundoEnd As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BlocoFundoOp2 As System.Windows.Forms.RadioButton
+    Friend WithEvents BlocoFundoOp As System.Windows.Forms.RadioButton
+    Friend WithEvents BlocoFundoAtivar As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents BlocoEspecialNVideo As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents BlocoEspecialEnd As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BlocoEspecialOp2 As System.Windows.Forms.RadioButton
+    Friend WithEvents BlocoEspecialOp As System.Windows.Forms.RadioButton
+    Friend WithEvents BlocoEspecialAtivar As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents OpFundo3 As System.Windows.Forms.RadioButton
+    Friend WithEvents OpFundo2 As System.Windows.Forms.RadioButton
+    Friend WithEvents OpFundo As System.Windows.Forms.RadioButton
+    Friend WithEvents BlocoEspecialIntervalo As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents RitmoAjuste As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents RitmoInt As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Balance As System.Windows.Forms.TextBox
+    Friend WithEvents BBalance As System.Windows.Forms.TrackBar
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboRitmo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents NRitmo24 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NRitmo23 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NRitmo22 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NRitmo21 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NRitmo20 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NRitmo19 As System.Windows.Forms.NumericUpDown
     Friend WithEvents NRitmo18 As System.Windows.Forms.NumericUpDown
     Friend WithEvents NRitmo17 As System.Windows.Forms.NumericUpDown
     Friend WithEvents NRitmo16 As System.Windows.Forms.NumericUpDown
@@ -79,3 +157,4 @@ Partial Class Config
     Friend WithEvents CheckModoQualidade As System.Windows.Forms.CheckBox
     Friend WithEvents Button5 As System.Windows.Forms.Button
 End Class
+

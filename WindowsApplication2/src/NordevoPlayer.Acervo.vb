@@ -262,7 +262,7 @@ Partial Public Class NordevoPlayer
                 If Len(dat3) > 18 Then
                     AnoIni = Mid(dat3, 1, 8)
                     AnoFim = Mid(dat3, 10, 8)
-                    dat5 = Mid(dat3, EfeitoLabelArtistaChar2, Len(dat3) - EfeitoLabelArtistaChar2 + 1)
+                    dat5 = Mid(dat3, 19, Len(dat3) - 19 + 1)
                 End If
                 ' Both dates must parse and the folder name must be non-empty. Otherwise the line
                 ' adds nothing and NPlaylist does not move.

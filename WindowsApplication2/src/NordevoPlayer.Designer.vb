@@ -121,7 +121,7 @@ Partial Class NordevoPlayer
         Me.Label3.Location = New System.Drawing.Point(52, 316)
         Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(64, EfeitoLabelArtistaChar2)
+        Me.Label3.Size = New System.Drawing.Size(64, 19)
         Me.Label3.TabIndex = 16
         Me.Label3.Text = "RELAX"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -136,7 +136,7 @@ Partial Class NordevoPlayer
         Me.Label4.Location = New System.Drawing.Point(355, 316)
         Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(56, EfeitoLabelArtistaChar2)
+        Me.Label4.Size = New System.Drawing.Size(56, 19)
         Me.Label4.TabIndex = 17
         Me.Label4.Text = "PUMP"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -538,7 +538,7 @@ Partial Class NordevoPlayer
         Me.Album1.Margin = New System.Windows.Forms.Padding(0)
         Me.Album1.Name = "Album1"
         Me.Album1.Size = New System.Drawing.Size(125, 114)
-        Me.Album1.TabIndex = EfeitoLabelArtistaChar2
+        Me.Album1.TabIndex = 19
         '
         'MyPanel3
         '
@@ -560,7 +560,7 @@ Partial Class NordevoPlayer
         Me.BotaoFerramentas.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
         Me.BotaoFerramentas.Name = "BotaoFerramentas"
         Me.BotaoFerramentas.Size = New System.Drawing.Size(24, 25)
-        Me.BotaoFerramentas.TabIndex = EfeitoLabelArtistaChar
+        Me.BotaoFerramentas.TabIndex = 13
         '
         'BotaoFechar
         '

@@ -312,13 +312,13 @@ Partial Public Class NordevoPlayer
 
                         ' MusicaData defaults to a date below the seek threshold used at song
                         ' start, so files without a timestamp play from the beginning. When the
-                        ' character at EfeitoLabelArtistaChar2 is an underscore, the text from
-                        ' character 20, of length Len minus EfeitoLabelArtistaChar2 minus 4, is
+                        ' character at position 19 is an underscore, the text from
+                        ' character 20, of length Len minus 19 minus 4, is
                         ' parsed as a date with commas turned into slashes and semicolons into
                         ' colons; text that will not parse leaves the default.
                         MusicaData = CDate("01/01/2018")
                         Try
-                            If Mid(MArq(0).Name, EfeitoLabelArtistaChar2, 1) = "_" Then MusicaData = CDate(Mid(MArq(0).Name, 20, Len(MArq(0).Name) - EfeitoLabelArtistaChar2 - 4).Replace(",", "/").Replace(";", ":"))
+                            If Mid(MArq(0).Name, 19, 1) = "_" Then MusicaData = CDate(Mid(MArq(0).Name, 20, Len(MArq(0).Name) - 19 - 4).Replace(",", "/").Replace(";", ":"))
                         Catch ex As Exception
 
                         End Try

@@ -149,7 +149,7 @@ Partial Public Class NordevoPlayer
         Dim MPalavra As Double
         Dim MMédia As Double
 
-        MOota = GetCorresp(Tags(CInt(Pos), EfeitoLabelArtistaChar2))
+        MOota = GetCorresp(Tags(CInt(Pos), 19))
         MPalavra = GetCorresp(Tags(CInt(Pos), 25))
 
         MMédia = (MOota + MPalavra) / 2

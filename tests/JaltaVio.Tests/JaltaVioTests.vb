@@ -9,7 +9,7 @@ Public Class JaltaVioTests
     Private Const ChaveSomaCerta As String = "00002-00040-06000-00002"
     Private Const ChaveSomaErrada As String = "00002-00040-06000-00003"
 
-    <Fact> Public Sub J1_Form1AchaAsPastasDoPlayerEAbreAsDuasJanelas()
+    <Fact> Public Sub Form1_AchaAsPastasDoPlayerEAbreAsDuasJanelas()
         Using f As New Form1
             f.Show()
             Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Radio Nordevo", IniPath)
@@ -29,7 +29,7 @@ Public Class JaltaVioTests
         End Using
     End Sub
 
-    <Fact> Public Sub J2_FormSerialEAtivacaoRecusamChaveErradaOuVazia()
+    <Fact> Public Sub FormSerialEAtivacao_RecusamChaveErradaOuVazia()
         Dim p = NovaPasta()
         AutSerial = "" : AutLiberado = False
         Using f As New FormSerial
@@ -54,7 +54,7 @@ Public Class JaltaVioTests
         Assert.Empty(Sql(p, "select * from misc"))
     End Sub
 
-    <Fact> Public Sub J2_SerialRegistradoSoDestravaComASenha()
+    <Fact> Public Sub FormSerial_SerialRegistradoSoDestravaComASenha()
         AutSerial = "1026-001"
         Using f As New FormSerial
             f.Show()
@@ -79,7 +79,7 @@ Public Class JaltaVioTests
         AutSerial = ""
     End Sub
 
-    <Fact> Public Sub J2_RegistrarSerialGravaORedEALinhaDoMisc()
+    <Fact> Public Sub RegistrarSerial_GravaORedEALinhaDoMisc()
         Dim p = NovaPasta()
         Assert.Equal(1, RegistrarSerial("1026-001", "11111-22222-33333-44444"))
         Dim computador = AutComputador
@@ -97,7 +97,7 @@ Public Class JaltaVioTests
         Assert.Equal(0, RegistrarSerial("1026-001", "11111-22222-33333-44444"))
     End Sub
 
-    <Fact> Public Sub J3_AutenticacaoHoraRecusaCodigoErradoEZerarContagemLiberaOsLogs()
+    <Fact> Public Sub FormAutenticacaoHora_RecusaCodigoErradoEZerarContagemLiberaOsLogs()
         Dim p = NovaPasta()
         AutSerial = "1026-001"
         Sql(p, "insert into Logs (Tipo, Musica, Data, Especial) values (0, 7, '01/02/2024 10:00:00', 0), (4, 7, '01/02/2024 10:05:00', 0);" &

@@ -1,6 +1,6 @@
 ''' <summary>
-''' JaltaVio (001): jobs J1-J3 through its own forms and Module1, then the rules they rest on.
-''' No valid key exists here: every key below is refused, and the jobs' work behind the licence is
+''' JaltaVio through its own forms and Module1, then the rules they rest on.
+''' No valid key exists here: every key below is refused, and the work behind the licence is
 ''' run by calling RegistrarSerial and ZerarContagem directly.
 ''' </summary>
 Public Class JaltaVioTests

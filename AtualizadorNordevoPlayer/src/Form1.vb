@@ -430,7 +430,7 @@ Public Class Form1
 
         Dim oProcessa As Process
         Dim oProcessa2 As Process
-        Dim oProcessaNordevo As Process
+        Dim oProcessa3 As Process
         Dim Reinicializar As Boolean
         Dim oProcessas As Process()
         Dim oProcessas2 As Process()
@@ -458,9 +458,9 @@ Public Class Form1
         Next
 
         oProcessas3 = Process.GetProcessesByName("JaltaVio")
-        For Each oProcessaNordevo In oProcessas3
-            oProcessaNordevo.Kill()
-            oProcessaNordevo.WaitForExit()
+        For Each oProcessa3 In oProcessas3
+            oProcessa3.Kill()
+            oProcessa3.WaitForExit()
         Next
 
 

@@ -548,7 +548,7 @@ Public Class Form1
             Try
                 ' Window style 2 is AppWinStyle.MinimizedFocus, so the restarted player opens
                 ' minimized with focus.
-                Shell(EndProg & "Nordevo Player.exe", 2)
+                Shell(EndProg & "Nordevo Player.exe", AppWinStyle.MinimizedFocus)
 
             Catch ex As Exception
                 MsgBox("Não foi possivel abrir o player novamente")

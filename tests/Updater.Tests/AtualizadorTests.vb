@@ -1,5 +1,5 @@
 ''' <summary>
-''' Updater (003): job U1 through AtualizarNordevo, then the rules it rests on. The update package
+''' Updater: the update through AtualizarNordevo, then the rules it rests on. The update package
 ''' lies beside the updater's assembly, the shared folder is the real CommonApplicationData\Radio
 ''' Nordevo and the registry is Mono's; Isolado puts back what a test changes there.
 ''' </summary>

@@ -321,8 +321,8 @@ Partial Public Class NordevoPlayer
                               ' track triggers at position 195. A stream that has stopped also
                               ' triggers.
                               If Info.Length.sec - s1.sec <= TempoCross \ 1000 Or Not Status.fPlay Then
-                                 TempoCrossIni = CDbl(s1.sec)
-                                 TempoCrossFim = CDbl(Info.Length.sec)
+                                 TempoCrossIni = s1.sec
+                                 TempoCrossFim = Info.Length.sec
                                  CliqueAvançar = 0
                                  ' State 4 before MusicaTocar marks the outgoing track as
                                  ' stopping, and TempoCrossIni/Fim give how much of it was left.
@@ -335,8 +335,8 @@ Partial Public Class NordevoPlayer
                               ZPlayer.GetStreamInfo(Info)
                               ZPlayer.GetStatus(Status)
                               If Not Status.fPlay Then
-                                 TempoCrossIni = CDbl(s1.sec)
-                                 TempoCrossFim = CDbl(Info.Length.sec)
+                                 TempoCrossIni = s1.sec
+                                 TempoCrossFim = Info.Length.sec
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
@@ -352,8 +352,8 @@ Partial Public Class NordevoPlayer
                               ZPlayer2.GetStreamInfo(Info)
                               ZPlayer2.GetStatus(Status)
                               If Info.Length.sec - s1.sec <= TempoCross \ 1000 Or Not Status.fPlay Then
-                                 TempoCrossIni = CDbl(s1.sec)
-                                 TempoCrossFim = CDbl(Info.Length.sec)
+                                 TempoCrossIni = s1.sec
+                                 TempoCrossFim = Info.Length.sec
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
@@ -362,8 +362,8 @@ Partial Public Class NordevoPlayer
                               ZPlayer2.GetStreamInfo(Info)
                               ZPlayer2.GetStatus(Status)
                               If Not Status.fPlay Then
-                                 TempoCrossIni = CDbl(s1.sec)
-                                 TempoCrossFim = CDbl(Info.Length.sec)
+                                 TempoCrossIni = s1.sec
+                                 TempoCrossFim = Info.Length.sec
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
@@ -380,8 +380,8 @@ Partial Public Class NordevoPlayer
                            ' time keeps its fraction when compared against TempoCross \ 1000.
                            If WMP.controls.currentPosition > 4 And Not IrModoEspecial And EfeitoCrossVinheta = 0 Then
                               If WMP.currentMedia.duration - WMP.controls.currentPosition <= TempoCross \ 1000 Or WMP.playState = 1 Then
-                                 TempoCrossIni = CDbl(WMP.controls.currentPosition)
-                                 TempoCrossFim = CDbl(WMP.currentMedia.duration)
+                                 TempoCrossIni = WMP.controls.currentPosition
+                                 TempoCrossFim = WMP.currentMedia.duration
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
@@ -390,8 +390,8 @@ Partial Public Class NordevoPlayer
                               ' playState 1 (Stopped) is the only advance condition here, because
                               ' the near-end trigger is bypassed.
                               If WMP.playState = 1 Then
-                                 TempoCrossIni = CDbl(WMP.controls.currentPosition)
-                                 TempoCrossFim = CDbl(WMP.currentMedia.duration)
+                                 TempoCrossIni = WMP.controls.currentPosition
+                                 TempoCrossFim = WMP.currentMedia.duration
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
@@ -400,16 +400,16 @@ Partial Public Class NordevoPlayer
                         Else
                            If WMP2.controls.currentPosition > 4 And Not IrModoEspecial And EfeitoCrossVinheta = 0 Then
                               If WMP2.currentMedia.duration - WMP2.controls.currentPosition <= TempoCross \ 1000 Or WMP2.playState = 1 Then
-                                 TempoCrossIni = CDbl(WMP2.controls.currentPosition)
-                                 TempoCrossFim = CDbl(WMP2.currentMedia.duration)
+                                 TempoCrossIni = WMP2.controls.currentPosition
+                                 TempoCrossFim = WMP2.currentMedia.duration
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()
                               End If
                            Else
                               If WMP2.playState = 1 Then
-                                 TempoCrossIni = CDbl(WMP2.controls.currentPosition)
-                                 TempoCrossFim = CDbl(WMP2.currentMedia.duration)
+                                 TempoCrossIni = WMP2.controls.currentPosition
+                                 TempoCrossFim = WMP2.currentMedia.duration
                                  CliqueAvançar = 0
                                  EstadoPlayer = 4
                                  MusicaTocar()

@@ -15,7 +15,7 @@ Partial Public Class NordevoPlayer
         Dim Dur2 As Integer = EfeitoLabelArtistaDur2, Pos2 As Integer = EfeitoLabelArtistaPos2
         ' Names of 13 characters or fewer are left unchanged and do not advance the counter.
         If Len(NomeArtista(0)) > EfeitoLabelArtistaChar Then
-            If EfeitoLabelArtistaDur > 4 Then
+            If EfeitoLabelArtistaDur > EfeitoLabelArtistaDurOri Then
                 EfeitoLabelArtistaDur = 1
                 Copiartemp = ""
                 ' Sets the cycle length: for a 20-character name, positions run from 1 to 34, and
@@ -46,7 +46,7 @@ Partial Public Class NordevoPlayer
         ' fourth tick, and the shared secondary position.
         If EfeitoLabelArtista2 Then
             If Len(NomeArtista(1)) > EfeitoLabelArtistaChar2 Then
-                If EfeitoLabelArtistaDur2 > 3 Then
+                If EfeitoLabelArtistaDur2 > EfeitoLabelArtistaDurOri2 Then
                     EfeitoLabelArtistaDur2 = 1
                     Copiartemp = ""
                     If EfeitoLabelArtistaPos2 > Len(NomeArtista(1)) + EfeitoLabelArtistaChar2 + 1 Then EfeitoLabelArtistaPos2 = 1
@@ -67,7 +67,7 @@ Partial Public Class NordevoPlayer
         End If
         If EfeitoLabelArtista3 Then
             If Len(NomeArtista(2)) > EfeitoLabelArtistaChar2 Then
-                If Dur2 > 3 Then
+                If Dur2 > EfeitoLabelArtistaDurOri2 Then
                     EfeitoLabelArtistaDur2 = 1
                     Copiartemp = ""
                     If Pos2 > Len(NomeArtista(2)) + EfeitoLabelArtistaChar2 + 1 Then Pos2 = 1
@@ -96,7 +96,7 @@ Partial Public Class NordevoPlayer
         Dim Dur2 As Integer = EfeitoLabelArtistaDur2
         ' Only labels wider than these pixel limits move; narrower ones keep their Left.
         If (LabelArtista.Width > 103) Or (LabelMusica.Width > 143) Then
-            If EfeitoLabelArtistaDur > 4 Then
+            If EfeitoLabelArtistaDur > EfeitoLabelArtistaDurOri Then
                 EfeitoLabelArtistaDur = 1
                 If LabelArtista.Width > 103 Then
                     LabelArtista.Left -= 3
@@ -114,7 +114,7 @@ Partial Public Class NordevoPlayer
         End If
         ' Applies the same pacing to the second pair, using the shared secondary counter.
         If (LabelArtista2.Width > 143) Or (LabelMusica2.Width > 143) Then
-            If EfeitoLabelArtistaDur2 > 3 Then
+            If EfeitoLabelArtistaDur2 > EfeitoLabelArtistaDurOri2 Then
                 EfeitoLabelArtistaDur2 = 1
                 ' Active labels loop indefinitely, while inactive ones take the settling branch
                 ' below.
@@ -150,7 +150,7 @@ Partial Public Class NordevoPlayer
         End If
         ' Mirrors the block above for the third pair and steps on the same ticks.
         If (LabelArtista3.Width > 143) Or (LabelMusica3.Width > 143) Then
-            If Dur2 > 3 Then
+            If Dur2 > EfeitoLabelArtistaDurOri2 Then
                 EfeitoLabelArtistaDur2 = 1
                 If EfeitoLabelArtista3 Then
                     If LabelArtista3.Width > 143 Then

@@ -56,9 +56,9 @@ Partial Public Class NordevoPlayer
             End If
         End If
 
-        ' VinhetaCarregar ends up in MusicaTocando, MusicaCarregar names the temp file and feeds
+        ' CodMusicaCarregar ends up in MusicaTocando, MusicaCarregar names the temp file and feeds
         ' PosMusica, and RitmoCarregar goes to MusicaTocandoRitmo.
-        Dim VinhetaCarregar As String
+        Dim CodMusicaCarregar As String
         Dim MusicaCarregar As String
         Dim RitmoCarregar As Integer
 
@@ -208,7 +208,7 @@ Partial Public Class NordevoPlayer
                 ' Jingles carry no song values, so both Carregar texts are set to 0, and the
                 ' rhythm value 5 is used for every jingle. EndVinhetaTocando is the file the play
                 ' section below opens.
-                VinhetaCarregar = 0
+                CodMusicaCarregar = 0
                 MusicaCarregar = 0
                 RitmoCarregar = 5
                 EndVinhetaTocando = VinhetaFixaEnd(PosVinhetaFixa)
@@ -240,7 +240,7 @@ Partial Public Class NordevoPlayer
                     ' call.
                     If ModoVinheta = 1 Then
                         NomeVinheta = VHSeqNome(SequenciaAtu, VinhetaAtuN)
-                        VinhetaCarregar = 0
+                        CodMusicaCarregar = 0
                         MusicaCarregar = 0
 
                         RitmoCarregar = 5
@@ -250,7 +250,7 @@ Partial Public Class NordevoPlayer
                     Else
                         NomeVinheta = GetNomeArquivo(EndVinhetaArq(VinhetaAtu))
 
-                        VinhetaCarregar = 0
+                        CodMusicaCarregar = 0
                         MusicaCarregar = 0
                         RitmoCarregar = 5
                         EndVinhetaTocando = EndVinhetaArq(VinhetaAtu)
@@ -274,10 +274,10 @@ Partial Public Class NordevoPlayer
                         ModoQualidade.ListMusicas.Items(CModoQualidadeProx).EnsureVisible()
                         ModoQualidade.ListMusicas.Items(CModoQualidadeProx).SubItems(3).Text = Val(ModoQualidade.ListMusicas.Items(CModoQualidadeProx).SubItems(3).Text) + 1
                         ModoQualidade.AtualizarRegModoQualidade(CModoQualidadeProx)
-                        ' The row Tag supplies VinhetaCarregar. MusicaCarregar becomes "0_" plus
+                        ' The row Tag supplies CodMusicaCarregar. MusicaCarregar becomes "0_" plus
                         ' the row index, which names the temp file, and the rhythm value 999 marks
                         ' this mode.
-                        VinhetaCarregar = Val(ModoQualidade.ListMusicas.Items(CModoQualidadeProx).Tag)
+                        CodMusicaCarregar = Val(ModoQualidade.ListMusicas.Items(CModoQualidadeProx).Tag)
                         MusicaCarregar = "0_" & CModoQualidadeProx
                         RitmoCarregar = 999
 
@@ -303,10 +303,10 @@ Partial Public Class NordevoPlayer
                             PosVinheta = NVinheta
                         End If
                         ' The queue file name is read by fixed positions: characters 1 to 6 go to
-                        ' MusicaCarregar, 8 to 14 to VinhetaCarregar and 16 to 18 to
+                        ' MusicaCarregar, 8 to 14 to CodMusicaCarregar and 16 to 18 to
                         ' RitmoCarregar. For a name starting "000012_0001234_005" these are
                         ' "000012", "0001234" and 5.
-                        VinhetaCarregar = Mid(MArq(0).Name, 8, 7)
+                        CodMusicaCarregar = Mid(MArq(0).Name, 8, 7)
                         MusicaCarregar = Mid(MArq(0).Name, 1, 6)
                         RitmoCarregar = Val(Mid(MArq(0).Name, 16, 3))
 
@@ -323,7 +323,7 @@ Partial Public Class NordevoPlayer
 
                         End Try
 
-                        If CModoQualidade > 0 Then MarcarModoQualidade(VinhetaCarregar, "tocar")
+                        If CModoQualidade > 0 Then MarcarModoQualidade(CodMusicaCarregar, "tocar")
 
                         Try
                             ' Deleting the file consumes the queue entry, so each entry plays
@@ -362,7 +362,7 @@ Partial Public Class NordevoPlayer
             EfeitoAvançar = False
             MudouRitmo = False
 
-            MusicaTocando = VinhetaCarregar
+            MusicaTocando = CodMusicaCarregar
             MusicaTocandoRitmo = RitmoCarregar
             ' A failed conversion of MusicaCarregar into PosMusica is caught, and 0 is stored
             ' instead.

@@ -147,14 +147,11 @@ Partial Public Class NordevoPlayer
     Function GetVibe(ByVal Pos) As Double
         Dim MOota As Double
         Dim MPalavra As Double
-        Dim MMédia As Double
 
         MOota = GetCorresp(Tags(CInt(Pos), 19))
         MPalavra = GetCorresp(Tags(CInt(Pos), 25))
 
-        MMédia = (MOota + MPalavra) / 2
-
-        Return MMédia
+        Return (MOota + MPalavra) / 2
 
     End Function
 

@@ -235,8 +235,8 @@ Partial Public Class NordevoPlayer
 
         Dim CamArq As String
         Dim tdur As Double
-        Dim horas As Integer
-        Dim minu As Integer
+        Dim minutos As Integer
+        Dim segundos As Integer
 
         Dim tdataI As Date = Nothing
         Dim TimeOff As Integer
@@ -274,13 +274,13 @@ Partial Public Class NordevoPlayer
             For b As Integer = tPri To CanCalc
                 String1 = "  START=" & Format(Hour(tdataI), "00") & ":" & Format(Minute(tdataI), "00") & ":" & Format(Second(tdataI), "00") & ";"
                 tdur = ProxMusicaDuracao(b)
-                ' The seconds are split with integer division into whole minutes (held in horas)
-                ' and leftover seconds (minu). For example, 245 gives 4 and 5, which is written as
+                ' The seconds are split with integer division into whole minutes (held in minutos)
+                ' and leftover seconds (segundos). For example, 245 gives 4 and 5, which is written as
                 ' "DURATION=00:04:05;".
-                horas = tdur \ 60
-                minu = tdur - (horas * 60)
+                minutos = tdur \ 60
+                segundos = tdur - (minutos * 60)
 
-                String2 = "  DURATION=00:" & Format(horas, "00") & ":" & Format(minu, "00") & ";"
+                String2 = "  DURATION=00:" & Format(minutos, "00") & ":" & Format(segundos, "00") & ";"
                 String3 = "  DATE=" & Format(Year(tdataI), "0000") & "/" & Format(Month(tdataI), "00") & "/" & Format(tdataI.Day, "00") & ";"
                 ' The event ID joins the channel as two digits, the EventoData date as eight
                 ' digits and EventoAtu + b as six digits. With channel 7, EventoAtu 40 and b = 1

@@ -363,12 +363,12 @@ Partial Public Class NordevoPlayer
         Dim AlbumFim As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
-        Dim Tempo As Integer = 200
+        Dim Alfa As Integer = 200
         Dim wy As Integer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Tempo, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumNg.GetPixel(wx, wy)))
             Next
         Next
 
@@ -390,12 +390,12 @@ Partial Public Class NordevoPlayer
         Dim AlbumFim As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
-        Dim Tempo As Integer = 130
+        Dim Alfa As Integer = 130
         Dim wy As Integer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Tempo, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumNg.GetPixel(wx, wy)))
             Next
         Next
 

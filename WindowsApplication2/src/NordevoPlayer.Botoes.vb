@@ -331,7 +331,7 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Private Sub Espelho_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Espelho.Paint
 
-        Dim AlbumNg As New Bitmap(HAlbum1.BackgroundImage, 94, 93)
+        Dim AlbumOri As New Bitmap(HAlbum1.BackgroundImage, 94, 93)
         Dim AlbumFim As New Bitmap(HAlbum1.BackgroundImage, 94, 31)
 
         AlbumFim.MakeTransparent()
@@ -340,13 +340,13 @@ Partial Public Class NordevoPlayer
         For wx As Integer = 0 To 93
             For wy As Integer = 62 To 92
                 TF = 0 + (((wy) - 62) * 4)
-                AlbumFim.SetPixel(wx, 92 - wy, Color.FromArgb(TF, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, 92 - wy, Color.FromArgb(TF, AlbumOri.GetPixel(wx, wy)))
 
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, 94, 31)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
 
@@ -359,7 +359,7 @@ Partial Public Class NordevoPlayer
     Private Sub Album2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Album2.Paint
         Dim Width2 As Integer = Album2.Width
         Dim Height2 As Integer = Album2.Height
-        Dim AlbumNg As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
+        Dim AlbumOri As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
         Dim AlbumFim As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
@@ -368,12 +368,12 @@ Partial Public Class NordevoPlayer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumOri.GetPixel(wx, wy)))
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
 
@@ -386,7 +386,7 @@ Partial Public Class NordevoPlayer
     Private Sub Album3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Album3.Paint
         Dim Width2 As Integer = Album3.Width
         Dim Height2 As Integer = Album3.Height
-        Dim AlbumNg As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
+        Dim AlbumOri As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
         Dim AlbumFim As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
@@ -395,12 +395,12 @@ Partial Public Class NordevoPlayer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumOri.GetPixel(wx, wy)))
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
     End Sub

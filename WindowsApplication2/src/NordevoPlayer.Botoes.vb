@@ -241,7 +241,7 @@ Partial Public Class NordevoPlayer
         Dim tdataI As Date = Nothing
         Dim TimeOff As Integer
 
-        Dim CanCalc As Integer
+        Dim UltBloco As Integer
 
         ' TempoCross is in milliseconds. It is turned into whole seconds of overlap between songs,
         ' so 3000 gives 3. Each scheduled start is pulled earlier by this amount.
@@ -250,8 +250,8 @@ Partial Public Class NordevoPlayer
         ' The last block is the smaller of AntecipacaoXML and the last filled slot, ProxMusicaNum - 1.
         ' The loop below runs from tPri up to that value inclusive.
         If ProxMusicaNum > AntecipacaoXML Then
-            CanCalc = AntecipacaoXML
-        Else : CanCalc = ProxMusicaNum - 1
+            UltBloco = AntecipacaoXML
+        Else : UltBloco = ProxMusicaNum - 1
         End If
 
         CamArq = EndXML & Format(CanalXML, "0000") & ".sdf"
@@ -271,7 +271,7 @@ Partial Public Class NordevoPlayer
             Else : tdataI = MusicaAtualInicio
             End If
 
-            For b As Integer = tPri To CanCalc
+            For b As Integer = tPri To UltBloco
                 String1 = "  START=" & Format(Hour(tdataI), "00") & ":" & Format(Minute(tdataI), "00") & ":" & Format(Second(tdataI), "00") & ";"
                 tdur = ProxMusicaDuracao(b)
                 ' The seconds are split with integer division into whole minutes (held in minutos)

@@ -446,14 +446,14 @@ Partial Public Class NordevoPlayer
         Dim Rows(2048) As String
         Dim NumLinha As Integer = 0
         Try
-            Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim FwFw2 As New System.IO.StreamReader(FwFw)
-            FwFw2.BaseStream.Seek(0, IO.SeekOrigin.Begin)
-            Do While FwFw2.Peek() > -1
-                Rows(NumLinha) = FwFw2.ReadLine
+            Dim frVH As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
+            Dim srVH As New System.IO.StreamReader(frVH)
+            srVH.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+            Do While srVH.Peek() > -1
+                Rows(NumLinha) = srVH.ReadLine
                 NumLinha = NumLinha + 1
             Loop
-            FwFw2.Close()
+            srVH.Close()
         Catch ex As Exception
         End Try
 
@@ -487,14 +487,14 @@ Partial Public Class NordevoPlayer
         VHChamadasNum = 0
         Dim LinhaAtual As Integer = 0
         Try
-            Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim FwFw2 As New System.IO.StreamReader(FwFw)
-            FwFw2.BaseStream.Seek(0, IO.SeekOrigin.Begin)
-            Do While FwFw2.Peek() > -1
-                Rows(NumLinha) = FwFw2.ReadLine
+            Dim frVH As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
+            Dim srVH As New System.IO.StreamReader(frVH)
+            srVH.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+            Do While srVH.Peek() > -1
+                Rows(NumLinha) = srVH.ReadLine
                 NumLinha = NumLinha + 1
             Loop
-            FwFw2.Close()
+            srVH.Close()
         Catch ex As Exception
         End Try
         ' Resetting to 0 here means a missing or empty file leaves the code at 0, so

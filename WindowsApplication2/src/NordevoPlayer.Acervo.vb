@@ -241,7 +241,7 @@ Partial Public Class NordevoPlayer
     Public Sub AbrirPlaylists()
         Dim dat3 As String
         Dim dat5 As String
-        Dim AnoIni, AnoFim As String
+        Dim DataIni, DataFim As String
         Dim FileReader As System.IO.StreamReader
         Dim FileReaderFs As System.IO.FileStream
         NPlaylist = 0
@@ -254,23 +254,23 @@ Partial Public Class NordevoPlayer
             FileReader.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
             Do While FileReader.Peek() > -1
                 dat3 = FileReader.ReadLine()
-                AnoIni = ""
-                AnoFim = ""
+                DataIni = ""
+                DataFim = ""
                 dat5 = ""
                 ' Lines of 18 characters or fewer keep empty fields, so IsDate fails and the line
                 ' is skipped. For a 25-character line, dat5 is characters 19 to 25.
                 If Len(dat3) > 18 Then
-                    AnoIni = Mid(dat3, 1, 8)
-                    AnoFim = Mid(dat3, 10, 8)
+                    DataIni = Mid(dat3, 1, 8)
+                    DataFim = Mid(dat3, 10, 8)
                     dat5 = Mid(dat3, 19, Len(dat3) - 19 + 1)
                 End If
                 ' Both dates must parse and the folder name must be non-empty. Otherwise the line
                 ' adds nothing and NPlaylist does not move.
-                If IsDate(AnoIni) = True And IsDate(AnoFim) = True Then
+                If IsDate(DataIni) = True And IsDate(DataFim) = True Then
                     If dat5 <> "" Then
                         Playlist(NPlaylist) = APPPath & dat5
-                        PlayListIni(NPlaylist) = CDate(AnoIni)
-                        PlaylistFim(NPlaylist) = CDate(AnoFim)
+                        PlayListIni(NPlaylist) = CDate(DataIni)
+                        PlaylistFim(NPlaylist) = CDate(DataFim)
                         NPlaylist = NPlaylist + 1
                     End If
                 End If

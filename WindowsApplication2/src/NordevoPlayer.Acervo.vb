@@ -287,7 +287,7 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Public Function CarregarMusicas(Optional ByVal tListagem As Integer = 0)
         Dim i, j, PosTag, Erro, a As Integer
-        Dim PosMusicasRed As Boolean
+        Dim MusicaBaixada As Boolean
         Dim srAr As System.IO.StreamReader
         Dim frAr As System.IO.FileStream
         Dim MusicaItem As ListViewItem
@@ -340,11 +340,11 @@ Partial Public Class NordevoPlayer
                             ' Erro22.
                             If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(PosTag, 0)), "0000000") & ".mre") = False Then
                                 Erro22 = Erro22 + 1
-                                PosMusicasRed = False
+                                MusicaBaixada = False
                             Else
-                                PosMusicasRed = True
+                                MusicaBaixada = True
                             End If
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 LDTexto = Tags(PosTag, 1) & " - " & Tags(PosTag, 3)
                             Else
                                 LDTexto = Tags(PosTag, 1) & " - " & Tags(PosTag, 3)
@@ -359,12 +359,12 @@ Partial Public Class NordevoPlayer
                             MusicaItem.SubItems.Add("0")
                             MusicaItem.SubItems.Add("0")
                             MusicaItem.SubItems.Add(Tags(PosTag, 1) & " - " & Tags(PosTag, 3))
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 MusicaItem.SubItems.Add("0")
                             Else
                                 MusicaItem.SubItems.Add("1")
                             End If
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 ' Downloaded songs go to ListMusicas (the "Prontas" tab). Missing
                                 ' ones go to ListMusicas2 (the "Baixando" tab).
                                 ModoQualidade.ListMusicas.Items.Add(MusicaItem)

@@ -312,7 +312,7 @@ Partial Public Class NordevoPlayer
         Tags(0, 18) = 999
         PosTag = 1
         j = 0
-        Dim Erro22 As Integer = 0
+        Dim NumBaixando As Integer = 0
         If CModoQualidade > 0 Then
             ModoQualidade.ListMusicas.Items.Clear()
             ModoQualidade.ListMusicas2.Items.Clear()
@@ -337,9 +337,9 @@ Partial Public Class NordevoPlayer
                         If CModoQualidade > 0 Then
                             ' A song counts as downloaded only when its encoded file exists, for
                             ' example mre\0000123.mre for code 123. Missing ones are counted in
-                            ' Erro22.
+                            ' NumBaixando.
                             If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(PosTag, 0)), "0000000") & ".mre") = False Then
-                                Erro22 = Erro22 + 1
+                                NumBaixando = NumBaixando + 1
                                 MusicaBaixada = False
                             Else
                                 MusicaBaixada = True
@@ -383,8 +383,8 @@ Partial Public Class NordevoPlayer
                     Erro = PosTag - 1
                 End If
                 If CModoQualidade > 0 Then
-                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & Erro - Erro22 & ")"
-                    ModoQualidade.TControl.TabPages(1).Text = "Baixando (" & Erro22 & ")"
+                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & Erro - NumBaixando & ")"
+                    ModoQualidade.TControl.TabPages(1).Text = "Baixando (" & NumBaixando & ")"
                     If tListagem = 0 Then
                         CarregarAprovadasModoQualidade()
                     End If

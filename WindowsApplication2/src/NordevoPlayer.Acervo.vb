@@ -286,7 +286,7 @@ Partial Public Class NordevoPlayer
     ''' songs in quality mode.
     ''' </summary>
     Public Function CarregarMusicas(Optional ByVal tListagem As Integer = 0)
-        Dim i, j, PosTag, Erro, a As Integer
+        Dim i, j, PosTag, NumMusicas, a As Integer
         Dim MusicaBaixada As Boolean
         Dim srAr As System.IO.StreamReader
         Dim frAr As System.IO.FileStream
@@ -296,7 +296,7 @@ Partial Public Class NordevoPlayer
         'Carregar Musicas
         j = 0
         i = 0
-        Erro = 0
+        NumMusicas = 0
         ' Blanks rows 0–6000 and columns 0–33, so these bounds must fit within the Tags array.
         Do While j <= 6000
             i = 0
@@ -378,22 +378,22 @@ Partial Public Class NordevoPlayer
 
                 'Relatorio de musicas 3 MODO QUALIDADE
                 If a = 0 Then  'playlist principal
-                    ' Erro is set to the number of songs read from the main playlist, which is
+                    ' NumMusicas is set to the number of songs read from the main playlist, which is
                     ' slot 0, before any other playlist is read.
-                    Erro = PosTag - 1
+                    NumMusicas = PosTag - 1
                 End If
                 If CModoQualidade > 0 Then
-                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & Erro - NumBaixando & ")"
+                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & NumMusicas - NumBaixando & ")"
                     ModoQualidade.TControl.TabPages(1).Text = "Baixando (" & NumBaixando & ")"
                     If tListagem = 0 Then
                         CarregarAprovadasModoQualidade()
                     End If
                 End If
-                ' Lines left over that do not complete a 33-line song mean a truncated file. Erro
+                ' Lines left over that do not complete a 33-line song mean a truncated file. NumMusicas
                 ' is forced to 1, which sends the download path below, and an error report is
                 ' sent.
                 If j <> 0 Then
-                    Erro = 1
+                    NumMusicas = 1
                     EnviarErro(AutSerial, "Arquivo de musicas corrompido")
                 End If
                 srAr.Close()
@@ -404,7 +404,7 @@ Partial Public Class NordevoPlayer
         ' Fewer than 5 songs, or a corrupt file, opens the update dialog with OpTipoAtu = 1. On
         ' success the config is reapplied and loading starts over recursively, and that load's
         ' jukebox pool stands. On failure the user is told and the program ends.
-        If Erro < 5 Then
+        If NumMusicas < 5 Then
             OpConcluido = False
             OpTipoAtu = 1
             Atualizar.ShowDialog()
@@ -426,7 +426,7 @@ Partial Public Class NordevoPlayer
             For i = 0 To 5
                 JukeBoxUltMusicas(i) = -1
             Next
-            For i = 0 To Erro
+            For i = 0 To NumMusicas
                 If Tags(i, 9) = "9" Or Tags(i, 9) = "10" Then
                     If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(i, 0)), "0000000") & ".mre") = True Then
                         JukeBox(JukeBoxN) = i

@@ -573,9 +573,9 @@ Partial Public Class NordevoPlayer
         Dim vCodS, vCodS1, vNomeS, vArquivoS, vSegundosS, vHoraInicioS, vHoraFinalS, vFinalSemanaS, vDiaSemanaS, vLixo2, vClienteS As String
         Dim vHoraInicial, vHoraFinal, vDia As String
         Dim NSound As Integer = 0
-        Dim vRestante As Integer = 0
+        Dim vNumLinhas As Integer = 0
         ' Any exception, including a missing file, ends reading silently; the lines read so far
-        ' are still counted in vRestante.
+        ' are still counted in vNumLinhas.
         Try
             Dim vFILE As FileStream
             Dim vSR As StreamReader
@@ -586,8 +586,8 @@ Partial Public Class NordevoPlayer
             vSR.BaseStream.Seek(0, SeekOrigin.Begin)
             'Comeca a ler o arquivo, e adciona ao vetor o conteudo de cada linha
             Do While vSR.Peek() > -1
-                sArray(vRestante) = vSR.ReadLine()
-                vRestante = vRestante + 1
+                sArray(vNumLinhas) = vSR.ReadLine()
+                vNumLinhas = vNumLinhas + 1
             Loop
             vSR.Close()
 
@@ -595,12 +595,12 @@ Partial Public Class NordevoPlayer
 
         End Try
 
-        If vRestante > 0 Then
+        If vNumLinhas > 0 Then
             Dim ts As Double
             Dim t As Double
             Dim n As Integer
             Dim s As String
-            For i = 0 To vRestante - 1
+            For i = 0 To vNumLinhas - 1
                 ' The output variables are cleared before each line, so every line starts from
                 ' empty values.
                 vCodS = ""

@@ -241,7 +241,7 @@ Partial Public Class NordevoPlayer
     Public Sub AbrirPlaylists()
         Dim dat3 As String
         Dim dat5 As String
-        Dim AnoIni, AnoFim As String
+        Dim DataIni, DataFim As String
         Dim FileReader As System.IO.StreamReader
         Dim FileReaderFs As System.IO.FileStream
         NPlaylist = 0
@@ -254,23 +254,23 @@ Partial Public Class NordevoPlayer
             FileReader.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
             Do While FileReader.Peek() > -1
                 dat3 = FileReader.ReadLine()
-                AnoIni = ""
-                AnoFim = ""
+                DataIni = ""
+                DataFim = ""
                 dat5 = ""
                 ' Lines of 18 characters or fewer keep empty fields, so IsDate fails and the line
                 ' is skipped. For a 25-character line, dat5 is characters 19 to 25.
                 If Len(dat3) > 18 Then
-                    AnoIni = Mid(dat3, 1, 8)
-                    AnoFim = Mid(dat3, 10, 8)
+                    DataIni = Mid(dat3, 1, 8)
+                    DataFim = Mid(dat3, 10, 8)
                     dat5 = Mid(dat3, 19, Len(dat3) - 19 + 1)
                 End If
                 ' Both dates must parse and the folder name must be non-empty. Otherwise the line
                 ' adds nothing and NPlaylist does not move.
-                If IsDate(AnoIni) = True And IsDate(AnoFim) = True Then
+                If IsDate(DataIni) = True And IsDate(DataFim) = True Then
                     If dat5 <> "" Then
                         Playlist(NPlaylist) = APPPath & dat5
-                        PlayListIni(NPlaylist) = CDate(AnoIni)
-                        PlaylistFim(NPlaylist) = CDate(AnoFim)
+                        PlayListIni(NPlaylist) = CDate(DataIni)
+                        PlaylistFim(NPlaylist) = CDate(DataFim)
                         NPlaylist = NPlaylist + 1
                     End If
                 End If
@@ -286,8 +286,8 @@ Partial Public Class NordevoPlayer
     ''' songs in quality mode.
     ''' </summary>
     Public Function CarregarMusicas(Optional ByVal tListagem As Integer = 0)
-        Dim i, j, PosTag, Erro, a As Integer
-        Dim PosMusicasRed As Boolean
+        Dim i, j, PosTag, NumMusicas, a As Integer
+        Dim MusicaBaixada As Boolean
         Dim srAr As System.IO.StreamReader
         Dim frAr As System.IO.FileStream
         Dim MusicaItem As ListViewItem
@@ -296,7 +296,7 @@ Partial Public Class NordevoPlayer
         'Carregar Musicas
         j = 0
         i = 0
-        Erro = 0
+        NumMusicas = 0
         ' Blanks rows 0–6000 and columns 0–33, so these bounds must fit within the Tags array.
         Do While j <= 6000
             i = 0
@@ -312,7 +312,7 @@ Partial Public Class NordevoPlayer
         Tags(0, 18) = 999
         PosTag = 1
         j = 0
-        Dim Erro22 As Integer = 0
+        Dim NumBaixando As Integer = 0
         If CModoQualidade > 0 Then
             ModoQualidade.ListMusicas.Items.Clear()
             ModoQualidade.ListMusicas2.Items.Clear()
@@ -337,14 +337,14 @@ Partial Public Class NordevoPlayer
                         If CModoQualidade > 0 Then
                             ' A song counts as downloaded only when its encoded file exists, for
                             ' example mre\0000123.mre for code 123. Missing ones are counted in
-                            ' Erro22.
+                            ' NumBaixando.
                             If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(PosTag, 0)), "0000000") & ".mre") = False Then
-                                Erro22 = Erro22 + 1
-                                PosMusicasRed = False
+                                NumBaixando = NumBaixando + 1
+                                MusicaBaixada = False
                             Else
-                                PosMusicasRed = True
+                                MusicaBaixada = True
                             End If
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 LDTexto = Tags(PosTag, 1) & " - " & Tags(PosTag, 3)
                             Else
                                 LDTexto = Tags(PosTag, 1) & " - " & Tags(PosTag, 3)
@@ -359,12 +359,12 @@ Partial Public Class NordevoPlayer
                             MusicaItem.SubItems.Add("0")
                             MusicaItem.SubItems.Add("0")
                             MusicaItem.SubItems.Add(Tags(PosTag, 1) & " - " & Tags(PosTag, 3))
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 MusicaItem.SubItems.Add("0")
                             Else
                                 MusicaItem.SubItems.Add("1")
                             End If
-                            If PosMusicasRed = True Then
+                            If MusicaBaixada = True Then
                                 ' Downloaded songs go to ListMusicas (the "Prontas" tab). Missing
                                 ' ones go to ListMusicas2 (the "Baixando" tab).
                                 ModoQualidade.ListMusicas.Items.Add(MusicaItem)
@@ -378,22 +378,22 @@ Partial Public Class NordevoPlayer
 
                 'Relatorio de musicas 3 MODO QUALIDADE
                 If a = 0 Then  'playlist principal
-                    ' Erro is set to the number of songs read from the main playlist, which is
+                    ' NumMusicas is set to the number of songs read from the main playlist, which is
                     ' slot 0, before any other playlist is read.
-                    Erro = PosTag - 1
+                    NumMusicas = PosTag - 1
                 End If
                 If CModoQualidade > 0 Then
-                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & Erro - Erro22 & ")"
-                    ModoQualidade.TControl.TabPages(1).Text = "Baixando (" & Erro22 & ")"
+                    ModoQualidade.TControl.TabPages(0).Text = "Prontas (" & NumMusicas - NumBaixando & ")"
+                    ModoQualidade.TControl.TabPages(1).Text = "Baixando (" & NumBaixando & ")"
                     If tListagem = 0 Then
                         CarregarAprovadasModoQualidade()
                     End If
                 End If
-                ' Lines left over that do not complete a 33-line song mean a truncated file. Erro
+                ' Lines left over that do not complete a 33-line song mean a truncated file. NumMusicas
                 ' is forced to 1, which sends the download path below, and an error report is
                 ' sent.
                 If j <> 0 Then
-                    Erro = 1
+                    NumMusicas = 1
                     EnviarErro(AutSerial, "Arquivo de musicas corrompido")
                 End If
                 srAr.Close()
@@ -404,7 +404,7 @@ Partial Public Class NordevoPlayer
         ' Fewer than 5 songs, or a corrupt file, opens the update dialog with OpTipoAtu = 1. On
         ' success the config is reapplied and loading starts over recursively, and that load's
         ' jukebox pool stands. On failure the user is told and the program ends.
-        If Erro < 5 Then
+        If NumMusicas < 5 Then
             OpConcluido = False
             OpTipoAtu = 1
             Atualizar.ShowDialog()
@@ -426,7 +426,7 @@ Partial Public Class NordevoPlayer
             For i = 0 To 5
                 JukeBoxUltMusicas(i) = -1
             Next
-            For i = 0 To Erro
+            For i = 0 To NumMusicas
                 If Tags(i, 9) = "9" Or Tags(i, 9) = "10" Then
                     If My.Computer.FileSystem.FileExists(APPPath & "mre\" & Format(Val(Tags(i, 0)), "0000000") & ".mre") = True Then
                         JukeBox(JukeBoxN) = i
@@ -446,14 +446,14 @@ Partial Public Class NordevoPlayer
         Dim Rows(2048) As String
         Dim NumLinha As Integer = 0
         Try
-            Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim FwFw2 As New System.IO.StreamReader(FwFw)
-            FwFw2.BaseStream.Seek(0, IO.SeekOrigin.Begin)
-            Do While FwFw2.Peek() > -1
-                Rows(NumLinha) = FwFw2.ReadLine
+            Dim frVH As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
+            Dim srVH As New System.IO.StreamReader(frVH)
+            srVH.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+            Do While srVH.Peek() > -1
+                Rows(NumLinha) = srVH.ReadLine
                 NumLinha = NumLinha + 1
             Loop
-            FwFw2.Close()
+            srVH.Close()
         Catch ex As Exception
         End Try
 
@@ -487,14 +487,14 @@ Partial Public Class NordevoPlayer
         VHChamadasNum = 0
         Dim LinhaAtual As Integer = 0
         Try
-            Dim FwFw As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim FwFw2 As New System.IO.StreamReader(FwFw)
-            FwFw2.BaseStream.Seek(0, IO.SeekOrigin.Begin)
-            Do While FwFw2.Peek() > -1
-                Rows(NumLinha) = FwFw2.ReadLine
+            Dim frVH As New System.IO.FileStream(APPPath & "\VH.txt", IO.FileMode.Open, System.IO.FileAccess.Read)
+            Dim srVH As New System.IO.StreamReader(frVH)
+            srVH.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+            Do While srVH.Peek() > -1
+                Rows(NumLinha) = srVH.ReadLine
                 NumLinha = NumLinha + 1
             Loop
-            FwFw2.Close()
+            srVH.Close()
         Catch ex As Exception
         End Try
         ' Resetting to 0 here means a missing or empty file leaves the code at 0, so

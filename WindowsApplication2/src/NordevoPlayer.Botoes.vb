@@ -235,13 +235,13 @@ Partial Public Class NordevoPlayer
 
         Dim CamArq As String
         Dim tdur As Double
-        Dim horas As Integer
-        Dim minu As Integer
+        Dim minutos As Integer
+        Dim segundos As Integer
 
         Dim tdataI As Date = Nothing
         Dim TimeOff As Integer
 
-        Dim CanCalc As Integer
+        Dim UltBloco As Integer
 
         ' TempoCross is in milliseconds. It is turned into whole seconds of overlap between songs,
         ' so 3000 gives 3. Each scheduled start is pulled earlier by this amount.
@@ -250,8 +250,8 @@ Partial Public Class NordevoPlayer
         ' The last block is the smaller of AntecipacaoXML and the last filled slot, ProxMusicaNum - 1.
         ' The loop below runs from tPri up to that value inclusive.
         If ProxMusicaNum > AntecipacaoXML Then
-            CanCalc = AntecipacaoXML
-        Else : CanCalc = ProxMusicaNum - 1
+            UltBloco = AntecipacaoXML
+        Else : UltBloco = ProxMusicaNum - 1
         End If
 
         CamArq = EndXML & Format(CanalXML, "0000") & ".sdf"
@@ -271,16 +271,16 @@ Partial Public Class NordevoPlayer
             Else : tdataI = MusicaAtualInicio
             End If
 
-            For b As Integer = tPri To CanCalc
+            For b As Integer = tPri To UltBloco
                 String1 = "  START=" & Format(Hour(tdataI), "00") & ":" & Format(Minute(tdataI), "00") & ":" & Format(Second(tdataI), "00") & ";"
                 tdur = ProxMusicaDuracao(b)
-                ' The seconds are split with integer division into whole minutes (held in horas)
-                ' and leftover seconds (minu). For example, 245 gives 4 and 5, which is written as
+                ' The seconds are split with integer division into whole minutes (held in minutos)
+                ' and leftover seconds (segundos). For example, 245 gives 4 and 5, which is written as
                 ' "DURATION=00:04:05;".
-                horas = tdur \ 60
-                minu = tdur - (horas * 60)
+                minutos = tdur \ 60
+                segundos = tdur - (minutos * 60)
 
-                String2 = "  DURATION=00:" & Format(horas, "00") & ":" & Format(minu, "00") & ";"
+                String2 = "  DURATION=00:" & Format(minutos, "00") & ":" & Format(segundos, "00") & ";"
                 String3 = "  DATE=" & Format(Year(tdataI), "0000") & "/" & Format(Month(tdataI), "00") & "/" & Format(tdataI.Day, "00") & ";"
                 ' The event ID joins the channel as two digits, the EventoData date as eight
                 ' digits and EventoAtu + b as six digits. With channel 7, EventoAtu 40 and b = 1
@@ -331,7 +331,7 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Private Sub Espelho_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Espelho.Paint
 
-        Dim AlbumNg As New Bitmap(HAlbum1.BackgroundImage, 94, 93)
+        Dim AlbumOri As New Bitmap(HAlbum1.BackgroundImage, 94, 93)
         Dim AlbumFim As New Bitmap(HAlbum1.BackgroundImage, 94, 31)
 
         AlbumFim.MakeTransparent()
@@ -340,13 +340,13 @@ Partial Public Class NordevoPlayer
         For wx As Integer = 0 To 93
             For wy As Integer = 62 To 92
                 TF = 0 + (((wy) - 62) * 4)
-                AlbumFim.SetPixel(wx, 92 - wy, Color.FromArgb(TF, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, 92 - wy, Color.FromArgb(TF, AlbumOri.GetPixel(wx, wy)))
 
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, 94, 31)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
 
@@ -359,21 +359,21 @@ Partial Public Class NordevoPlayer
     Private Sub Album2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Album2.Paint
         Dim Width2 As Integer = Album2.Width
         Dim Height2 As Integer = Album2.Height
-        Dim AlbumNg As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
+        Dim AlbumOri As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
         Dim AlbumFim As New Bitmap(HAlbum2.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
-        Dim Tempo As Integer = 200
+        Dim Alfa As Integer = 200
         Dim wy As Integer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Tempo, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumOri.GetPixel(wx, wy)))
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
 
@@ -386,21 +386,21 @@ Partial Public Class NordevoPlayer
     Private Sub Album3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Album3.Paint
         Dim Width2 As Integer = Album3.Width
         Dim Height2 As Integer = Album3.Height
-        Dim AlbumNg As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
+        Dim AlbumOri As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
         Dim AlbumFim As New Bitmap(HAlbum3.BackgroundImage, Width2, Height2)
         AlbumFim.MakeTransparent()
 
-        Dim Tempo As Integer = 130
+        Dim Alfa As Integer = 130
         Dim wy As Integer
 
         For wx As Integer = 0 To Width2 - 1
             For wy = 0 To Height2 - 1
-                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Tempo, AlbumNg.GetPixel(wx, wy)))
+                AlbumFim.SetPixel(wx, wy, Color.FromArgb(Alfa, AlbumOri.GetPixel(wx, wy)))
             Next
         Next
 
         e.Graphics.DrawImage(AlbumFim, 0, 0, Width2, Height2)
-        AlbumNg.Dispose()
+        AlbumOri.Dispose()
         AlbumFim.Dispose()
 
     End Sub

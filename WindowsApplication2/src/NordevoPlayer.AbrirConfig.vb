@@ -9,7 +9,7 @@ Partial Public Class NordevoPlayer
     ''' </summary>
     Public Sub AbrirConfig(Optional tTipo As Integer = 0)
 
-        Call SetErrorMode(1)
+        Call SetErrorMode(SEM_FAILCRITICALERRORS)
 
         ' Reset before reading so that no quality-mode activation from an earlier load carries
         ' over.

@@ -12,7 +12,7 @@ Partial Public Class NordevoPlayer
     ''' AplicarConfig, so any other tTipo only loads the values.
     ''' </summary>
     Sub AbrirConfigOld(Optional ByVal tTipo As Integer = 0)
-        SetErrorMode(1)
+        SetErrorMode(SEM_FAILCRITICALERRORS)
 
         Try
             ' A default config.ini from the application folder is copied only when IniPath has

@@ -358,7 +358,7 @@ Partial Public Class NordevoPlayer
     ''' beside the executable.
     ''' </summary>
     Public Sub AbrirEndDirPlayer()
-        SetErrorMode(&H1)
+        SetErrorMode(SEM_FAILCRITICALERRORS)
 
         ' Cleared first, so any failure below leaves it empty rather than holding an earlier
         ' value.

@@ -530,8 +530,8 @@ Public Class Video
     End Sub
     ''' <summary>
     ''' Builds the taco background playlist directly into EndVideo as rounds of two background
-    ''' commercials, plus one music clip when BlocoEspecialTipo is 2. OAT holds each slot's
-    ''' commercial index and OAM its music index, with -1 for the other kind. Until every clip of a
+    ''' commercials, plus one music clip when BlocoEspecialTipo is 2. IndComercial holds each slot's
+    ''' commercial index and IndMusica its music index, with -1 for the other kind. Until every clip of a
     ''' kind has been used once, picks of that kind are unique across the whole list; after that
     ''' they only have to differ from the last four slots, or for commercials from the last
     ''' (commercials - 1) slots when there are fewer, so that one clip always lies outside them. The
@@ -542,7 +542,7 @@ Public Class Video
         Dim FimSeq As Boolean
         Dim VideoAtu2, Arq2, A, Item, VcomercialFundo, VMusic As Integer
         Dim gerador As New Random
-        Dim OAT(100), OAM(100) As Object
+        Dim IndComercial(100), IndMusica(100) As Object
         'criar uma sequencia de abertura, comercial, musica, comercial, abertura musica comercial
         FimSeq = False
         ' Example with 5 commercials and no music: rounds fill slots 0 and 1, then 2 and 3, then
@@ -561,9 +561,9 @@ Public Class Video
                     If VcomercialFundo <> NumTacoComercialFundo Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
+                            If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndMusica(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
                         End If
                     Else
                         If NoSeq = True Then
@@ -571,10 +571,10 @@ Public Class Video
                             ' commercials, and indices below 0 near the start of the list are skipped.
                             For Item = Arq2 - Math.Min(4, NumTacoComercialFundo - 1) To Arq2 - 1
                                 If Item >= 0 Then
-                                    If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndMusica(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1
                         End If
                     End If
 
@@ -588,18 +588,18 @@ Public Class Video
                     If VMusic <> NumTacoMusic Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndMusica(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1 : VMusic += 1
+                            If NoSeq = True Then IndMusica(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1 : VMusic += 1
                         End If
                     Else
                         If NoSeq = True Then
                             For Item = Arq2 - 4 To Arq2 - 1
                                 If Item >= 0 And NumTacoMusic > 1 Then
-                                    If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndMusica(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndMusica(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1
                         End If
                     End If
                 End While
@@ -637,15 +637,15 @@ Public Class Video
         Dim FimSeq As Boolean
         Dim VideoAtu2, Arq2, A, Item, VcomercialFundo, VMusic As Integer
         Dim gerador As New Random
-        Dim OAT(200), OAM(200) As Object
+        Dim IndComercial(200), IndRir(200) As Object
         'criar uma sequencia de abertura, comercial, musica, comercial, abertura musica comercial
         FimSeq = False
         Arq2 = 0
         While FimSeq = False
             ' Only EndTacoAbertura(0) and, below, EndTacoSaida(0) are ever used from those
-            ' folders. Their OAT and OAM entries are -1, so these slots never block a pick.
+            ' folders. Their IndComercial and IndRir entries are -1, so these slots never block a pick.
             EndVideoEsp2(Arq2) = EndTacoAbertura(0)
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             NoSeq = False
             While NoSeq = False
                 VideoAtu2 = gerador.Next(0, NumTacoComercial)
@@ -653,18 +653,18 @@ Public Class Video
                 If VcomercialFundo <> NumTacoComercial Then
                     If NoSeq = True Then
                         For Item = 0 To Arq2 - 1
-                            If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                            If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                         Next
-                        If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
+                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
                     End If
                 Else
                     If NoSeq = True Then
                         For Item = Arq2 - 7 To Arq2 - 1
                             If Item >= 0 And NumTacoComercial > 1 Then
-                                If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             End If
                         Next
-                        If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1
+                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1
                     End If
                 End If
 
@@ -677,35 +677,35 @@ Public Class Video
                     If VMusic <> NumTacoRir Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndRir(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VMusic += 1
+                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VMusic += 1
                         End If
                     Else
                         If NoSeq = True Then
                             For Item = Arq2 - 7 To Arq2 - 1
                                 If Item >= 0 And NumTacoRir > 1 Then
-                                    If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndRir(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1
                         End If
                     End If
                 End While
                 'aqui caso foi um rir entramos nessa etapa para inserir um outro rir dentro do rir
-                Item = CInt(OAM(Arq2 - 1))
-                ' The comedy clip was just placed at Arq2 - 1, so its OAM entry is its index in
+                Item = CInt(IndRir(Arq2 - 1))
+                ' The comedy clip was just placed at Arq2 - 1, so its IndRir entry is its index in
                 ' EndTacoRir and selects the matching row of EndTacoRir2.
                 VideoAtu2 = gerador.Next(0, NumTacoRir2(Item))
                 EndVideoEsp2(Arq2) = EndTacoRir2(Item, VideoAtu2)
-                OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+                IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             End If
             EndVideoEsp2(Arq2) = EndTacoSaida(0)
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             ' The marker stops VideoTocarEsp at the end of each block, so one block plays per
             ' special entry.
             EndVideoEsp2(Arq2) = "FINAL"
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             ' The limit is checked after a whole block of at most six slots, so the list stops at
             ' 196 slots at most, within EndVideoEsp2's 201.
             If Arq2 > 190 Then FimSeq = True 'quebrar o loop pois foi ultrapassado o limite de programas

@@ -635,7 +635,7 @@ Public Class Video
     Public Sub NovaSequenciaVideoTacoEsp()
         Dim NoSeq As Boolean
         Dim FimSeq As Boolean
-        Dim VideoAtu2, Arq2, A, Item, VcomercialFundo, VMusic As Integer
+        Dim VideoAtu2, Arq2, A, Item, Vcomercial, VRir As Integer
         Dim gerador As New Random
         Dim IndComercial(200), IndRir(200) As Object
         'criar uma sequencia de abertura, comercial, musica, comercial, abertura musica comercial
@@ -650,12 +650,12 @@ Public Class Video
             While NoSeq = False
                 VideoAtu2 = gerador.Next(0, NumTacoComercial)
                 NoSeq = True
-                If VcomercialFundo <> NumTacoComercial Then
+                If Vcomercial <> NumTacoComercial Then
                     If NoSeq = True Then
                         For Item = 0 To Arq2 - 1
                             If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                         Next
-                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
+                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : Vcomercial += 1
                     End If
                 Else
                     If NoSeq = True Then
@@ -674,12 +674,12 @@ Public Class Video
                 While NoSeq = False
                     VideoAtu2 = gerador.Next(0, NumTacoRir)
                     NoSeq = True
-                    If VMusic <> NumTacoRir Then
+                    If VRir <> NumTacoRir Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
                                 If IndRir(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VMusic += 1
+                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VRir += 1
                         End If
                     Else
                         If NoSeq = True Then
@@ -710,9 +710,9 @@ Public Class Video
             ' 196 slots at most, within EndVideoEsp2's 201.
             If Arq2 > 190 Then FimSeq = True 'quebrar o loop pois foi ultrapassado o limite de programas
             If BlocoEspecialTipo = 2 Then
-                If VcomercialFundo >= NumTacoComercial And VMusic >= NumTacoRir Then FimSeq = True
+                If Vcomercial >= NumTacoComercial And VRir >= NumTacoRir Then FimSeq = True
             Else
-                If VcomercialFundo >= NumTacoComercial Then FimSeq = True
+                If Vcomercial >= NumTacoComercial Then FimSeq = True
             End If
 
         End While

@@ -855,7 +855,7 @@ Public Class Video
     ''' </summary>
     Public Sub EntrarModoEspecial()
         Dim VC, VC1, A, ModoSeguirRegras, AtuVideo, Item, Sequ, VideoAtu2 As Integer
-        Dim GatduVideo As Boolean
+        Dim NoSeq As Boolean
         Dim gerador As New Random
         ' Stopping the player is what lets Timer1_Tick see Stopped and begin the new block.
         WMPVideo.Ctlcontrols.stop()
@@ -897,17 +897,17 @@ Public Class Video
             Else
                 ' Rejection sampling yields ModoSeguirRegras distinct indices in random order.
                 For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarE(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarE(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarE(Item) = VideoAtu2
                     End While
                 Next
             End If
@@ -942,17 +942,17 @@ Public Class Video
                 Next
             Else
                 For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarP(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarP(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarP(Item) = VideoAtu2
                     End While
                 Next
             End If
@@ -980,17 +980,17 @@ Public Class Video
                 Next
             Else
                 For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarS(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarS(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarS(Item) = VideoAtu2
                     End While
                 Next
             End If

@@ -854,7 +854,7 @@ Public Class Video
     ''' instead.
     ''' </summary>
     Public Sub EntrarModoEspecial()
-        Dim VC, VC1, A, ModoSeguirRegras, AtuVideo, Item, Sequ, VideoAtu2 As Integer
+        Dim VC, VC1, A, NumTocar, AtuVideo, Item, Sequ, VideoAtu2 As Integer
         Dim NoSeq As Boolean
         Dim gerador As New Random
         ' Stopping the player is what lets Timer1_Tick see Stopped and begin the new block.
@@ -875,9 +875,9 @@ Public Class Video
             ' The count is capped by what exists: with NVE 3 but only 2 COMERCIALINI files, 2 are
             ' played.
             If BlocoEspecialNVE < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNVE
+                NumTocar = BlocoEspecialNVE
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -895,8 +895,8 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNVE Then AtuVideo = -1
                 Next
             Else
-                ' Rejection sampling yields ModoSeguirRegras distinct indices in random order.
-                For Item = 0 To ModoSeguirRegras - 1
+                ' Rejection sampling yields NumTocar distinct indices in random order.
+                For Item = 0 To NumTocar - 1
                     NoSeq = False
                     While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
@@ -911,7 +911,7 @@ Public Class Video
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspE(OrdemTocarE(Item))
                 VC += 1
             Next
@@ -922,9 +922,9 @@ Public Class Video
                 If UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 6)) <> "INICIO" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 3)) <> "FIM" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) <> "COMERCIALINI" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) <> "COMERCIALFIM" Then EndVideoEspP(VC1) = EndVideoEsp(A) : VC1 += 1
             Next
             If BlocoEspecialNV < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNV
+                NumTocar = BlocoEspecialNV
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -941,7 +941,7 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNV Then AtuVideo = -1
                 Next
             Else
-                For Item = 0 To ModoSeguirRegras - 1
+                For Item = 0 To NumTocar - 1
                     NoSeq = False
                     While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
@@ -956,7 +956,7 @@ Public Class Video
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspP(OrdemTocarP(Item))
                 VC += 1
             Next
@@ -965,9 +965,9 @@ Public Class Video
                 If UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) = "COMERCIALFIM" Then EndVideoEspS(VC1) = EndVideoEsp(A) : VC1 += 1
             Next
             If BlocoEspecialNVS < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNVS
+                NumTocar = BlocoEspecialNVS
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -979,7 +979,7 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNVS Then AtuVideo = -1
                 Next
             Else
-                For Item = 0 To ModoSeguirRegras - 1
+                For Item = 0 To NumTocar - 1
                     NoSeq = False
                     While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
@@ -994,7 +994,7 @@ Public Class Video
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspS(OrdemTocarS(Item))
                 VC += 1
             Next

@@ -563,10 +563,10 @@ Module Module1
         'os
         Try
             ' cria um objeto de pesquisa
-            Dim objXMLSearch = New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
+            Dim objPesquisa = New ManagementObjectSearcher("SELECT * FROM Win32_OperatingSystem")
 
             ' percorre os objetos retornados
-            For Each obj As ManagementBaseObject In objXMLSearch.Get()
+            For Each obj As ManagementBaseObject In objPesquisa.Get()
                 iOS = iOS & obj("name").ToString
                 iOS = iOS & "_" & obj("version").ToString
                 iOS = iOS & "_" & obj("CSDVersion")
@@ -582,10 +582,10 @@ Module Module1
         'computador e memória'
         Try
             ' cria um objeto de pesquisa
-            Dim objXMLSearch = New ManagementObjectSearcher("SELECT * FROM Win32_ComputerSystem")
+            Dim objPesquisa = New ManagementObjectSearcher("SELECT * FROM Win32_ComputerSystem")
 
             ' percorre os objetos retornados
-            For Each obj As ManagementBaseObject In objXMLSearch.Get()
+            For Each obj As ManagementBaseObject In objPesquisa.Get()
                 iMemoriaRam = iMemoriaRam & obj("totalphysicalmemory").ToString
                 iMemoriaRam = iMemoriaRam & ";"
                 iComputador = iComputador & obj("manufacturer").ToString
@@ -601,10 +601,10 @@ Module Module1
         'Processador
         Try
             ' cria um objeto de pesquisa
-            Dim objXMLSearch = New ManagementObjectSearcher("SELECT * FROM Win32_Processor")
+            Dim objPesquisa = New ManagementObjectSearcher("SELECT * FROM Win32_Processor")
 
             ' percorre os objetos retornados
-            For Each obj As ManagementBaseObject In objXMLSearch.Get()
+            For Each obj As ManagementBaseObject In objPesquisa.Get()
                 iProcessador = iProcessador & "Clock Max:" & obj("MaxClockSpeed").ToString
                 iProcessador = iProcessador & "_" & "Clock Atual: " & obj("CurrentClockSpeed").ToString
                 iProcessador = iProcessador & "_" & "Nucleos:" & obj("NumberofCores").ToString
@@ -625,10 +625,10 @@ Module Module1
         'Som
         Try
             ' cria um objeto de pesquisa
-            Dim objXMLSearch = New ManagementObjectSearcher("SELECT * FROM Win32_SoundDevice")
+            Dim objPesquisa = New ManagementObjectSearcher("SELECT * FROM Win32_SoundDevice")
 
             ' percorre os objetos retornados
-            For Each obj As ManagementBaseObject In objXMLSearch.Get()
+            For Each obj As ManagementBaseObject In objPesquisa.Get()
                 iSom = iSom & obj("Caption").ToString
                 iSom = iSom & "_" & "Status: " & obj("Status").ToString
                 iSom = iSom & "_" & "StatusInfo:" & obj("StatusInfo").ToString

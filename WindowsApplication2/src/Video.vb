@@ -530,8 +530,8 @@ Public Class Video
     End Sub
     ''' <summary>
     ''' Builds the taco background playlist directly into EndVideo as rounds of two background
-    ''' commercials, plus one music clip when BlocoEspecialTipo is 2. OAT holds each slot's
-    ''' commercial index and OAM its music index, with -1 for the other kind. Until every clip of a
+    ''' commercials, plus one music clip when BlocoEspecialTipo is 2. IndComercial holds each slot's
+    ''' commercial index and IndMusica its music index, with -1 for the other kind. Until every clip of a
     ''' kind has been used once, picks of that kind are unique across the whole list; after that
     ''' they only have to differ from the last four slots, or for commercials from the last
     ''' (commercials - 1) slots when there are fewer, so that one clip always lies outside them. The
@@ -542,7 +542,7 @@ Public Class Video
         Dim FimSeq As Boolean
         Dim VideoAtu2, Arq2, A, Item, VcomercialFundo, VMusic As Integer
         Dim gerador As New Random
-        Dim OAT(100), OAM(100) As Object
+        Dim IndComercial(100), IndMusica(100) As Object
         'criar uma sequencia de abertura, comercial, musica, comercial, abertura musica comercial
         FimSeq = False
         ' Example with 5 commercials and no music: rounds fill slots 0 and 1, then 2 and 3, then
@@ -561,9 +561,9 @@ Public Class Video
                     If VcomercialFundo <> NumTacoComercialFundo Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
+                            If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndMusica(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
                         End If
                     Else
                         If NoSeq = True Then
@@ -571,10 +571,10 @@ Public Class Video
                             ' commercials, and indices below 0 near the start of the list are skipped.
                             For Item = Arq2 - Math.Min(4, NumTacoComercialFundo - 1) To Arq2 - 1
                                 If Item >= 0 Then
-                                    If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndMusica(Arq2) = -1 : EndVideo(Arq2) = EndTacoComercialFundo(VideoAtu2) : Arq2 += 1
                         End If
                     End If
 
@@ -588,18 +588,18 @@ Public Class Video
                     If VMusic <> NumTacoMusic Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndMusica(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1 : VMusic += 1
+                            If NoSeq = True Then IndMusica(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1 : VMusic += 1
                         End If
                     Else
                         If NoSeq = True Then
                             For Item = Arq2 - 4 To Arq2 - 1
                                 If Item >= 0 And NumTacoMusic > 1 Then
-                                    If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndMusica(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndMusica(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideo(Arq2) = EndTacoMusic(VideoAtu2) : Arq2 += 1
                         End If
                     End If
                 End While
@@ -635,36 +635,36 @@ Public Class Video
     Public Sub NovaSequenciaVideoTacoEsp()
         Dim NoSeq As Boolean
         Dim FimSeq As Boolean
-        Dim VideoAtu2, Arq2, A, Item, VcomercialFundo, VMusic As Integer
+        Dim VideoAtu2, Arq2, A, Item, Vcomercial, VRir As Integer
         Dim gerador As New Random
-        Dim OAT(200), OAM(200) As Object
+        Dim IndComercial(200), IndRir(200) As Object
         'criar uma sequencia de abertura, comercial, musica, comercial, abertura musica comercial
         FimSeq = False
         Arq2 = 0
         While FimSeq = False
             ' Only EndTacoAbertura(0) and, below, EndTacoSaida(0) are ever used from those
-            ' folders. Their OAT and OAM entries are -1, so these slots never block a pick.
+            ' folders. Their IndComercial and IndRir entries are -1, so these slots never block a pick.
             EndVideoEsp2(Arq2) = EndTacoAbertura(0)
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             NoSeq = False
             While NoSeq = False
                 VideoAtu2 = gerador.Next(0, NumTacoComercial)
                 NoSeq = True
-                If VcomercialFundo <> NumTacoComercial Then
+                If Vcomercial <> NumTacoComercial Then
                     If NoSeq = True Then
                         For Item = 0 To Arq2 - 1
-                            If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                            If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                         Next
-                        If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : VcomercialFundo += 1
+                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1 : Vcomercial += 1
                     End If
                 Else
                     If NoSeq = True Then
                         For Item = Arq2 - 7 To Arq2 - 1
                             If Item >= 0 And NumTacoComercial > 1 Then
-                                If OAT(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndComercial(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             End If
                         Next
-                        If NoSeq = True Then OAT(Arq2) = VideoAtu2 : OAM(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1
+                        If NoSeq = True Then IndComercial(Arq2) = VideoAtu2 : IndRir(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoComercial(VideoAtu2) : Arq2 += 1
                     End If
                 End If
 
@@ -674,45 +674,45 @@ Public Class Video
                 While NoSeq = False
                     VideoAtu2 = gerador.Next(0, NumTacoRir)
                     NoSeq = True
-                    If VMusic <> NumTacoRir Then
+                    If VRir <> NumTacoRir Then
                         If NoSeq = True Then
                             For Item = 0 To Arq2 - 1
-                                If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                If IndRir(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VMusic += 1
+                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1 : VRir += 1
                         End If
                     Else
                         If NoSeq = True Then
                             For Item = Arq2 - 7 To Arq2 - 1
                                 If Item >= 0 And NumTacoRir > 1 Then
-                                    If OAM(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
+                                    If IndRir(Item) = VideoAtu2 Then NoSeq = False : Item = Arq2 + 1
                                 End If
                             Next
-                            If NoSeq = True Then OAM(Arq2) = VideoAtu2 : OAT(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1
+                            If NoSeq = True Then IndRir(Arq2) = VideoAtu2 : IndComercial(Arq2) = -1 : EndVideoEsp2(Arq2) = EndTacoRir(VideoAtu2) : Arq2 += 1
                         End If
                     End If
                 End While
                 'aqui caso foi um rir entramos nessa etapa para inserir um outro rir dentro do rir
-                Item = CInt(OAM(Arq2 - 1))
-                ' The comedy clip was just placed at Arq2 - 1, so its OAM entry is its index in
+                Item = CInt(IndRir(Arq2 - 1))
+                ' The comedy clip was just placed at Arq2 - 1, so its IndRir entry is its index in
                 ' EndTacoRir and selects the matching row of EndTacoRir2.
                 VideoAtu2 = gerador.Next(0, NumTacoRir2(Item))
                 EndVideoEsp2(Arq2) = EndTacoRir2(Item, VideoAtu2)
-                OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+                IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             End If
             EndVideoEsp2(Arq2) = EndTacoSaida(0)
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             ' The marker stops VideoTocarEsp at the end of each block, so one block plays per
             ' special entry.
             EndVideoEsp2(Arq2) = "FINAL"
-            OAT(Arq2) = -1 : OAM(Arq2) = -1 : Arq2 += 1
+            IndComercial(Arq2) = -1 : IndRir(Arq2) = -1 : Arq2 += 1
             ' The limit is checked after a whole block of at most six slots, so the list stops at
             ' 196 slots at most, within EndVideoEsp2's 201.
             If Arq2 > 190 Then FimSeq = True 'quebrar o loop pois foi ultrapassado o limite de programas
             If BlocoEspecialTipo = 2 Then
-                If VcomercialFundo >= NumTacoComercial And VMusic >= NumTacoRir Then FimSeq = True
+                If Vcomercial >= NumTacoComercial And VRir >= NumTacoRir Then FimSeq = True
             Else
-                If VcomercialFundo >= NumTacoComercial Then FimSeq = True
+                If Vcomercial >= NumTacoComercial Then FimSeq = True
             End If
 
         End While
@@ -854,8 +854,8 @@ Public Class Video
     ''' instead.
     ''' </summary>
     Public Sub EntrarModoEspecial()
-        Dim VC, VC1, A, ModoSeguirRegras, AtuVideo, Item, Sequ, VideoAtu2 As Integer
-        Dim GatduVideo As Boolean
+        Dim VC, VC1, A, NumTocar, AtuVideo, Item, Sequ, VideoAtu2 As Integer
+        Dim NoSeq As Boolean
         Dim gerador As New Random
         ' Stopping the player is what lets Timer1_Tick see Stopped and begin the new block.
         WMPVideo.Ctlcontrols.stop()
@@ -875,9 +875,9 @@ Public Class Video
             ' The count is capped by what exists: with NVE 3 but only 2 COMERCIALINI files, 2 are
             ' played.
             If BlocoEspecialNVE < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNVE
+                NumTocar = BlocoEspecialNVE
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -895,23 +895,23 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNVE Then AtuVideo = -1
                 Next
             Else
-                ' Rejection sampling yields ModoSeguirRegras distinct indices in random order.
-                For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                ' Rejection sampling yields NumTocar distinct indices in random order.
+                For Item = 0 To NumTocar - 1
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarE(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarE(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarE(Item) = VideoAtu2
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspE(OrdemTocarE(Item))
                 VC += 1
             Next
@@ -922,9 +922,9 @@ Public Class Video
                 If UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 6)) <> "INICIO" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 3)) <> "FIM" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) <> "COMERCIALINI" And UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) <> "COMERCIALFIM" Then EndVideoEspP(VC1) = EndVideoEsp(A) : VC1 += 1
             Next
             If BlocoEspecialNV < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNV
+                NumTocar = BlocoEspecialNV
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -941,22 +941,22 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNV Then AtuVideo = -1
                 Next
             Else
-                For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                For Item = 0 To NumTocar - 1
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarP(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarP(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarP(Item) = VideoAtu2
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspP(OrdemTocarP(Item))
                 VC += 1
             Next
@@ -965,9 +965,9 @@ Public Class Video
                 If UCase(Mid(EndVideoEsp(A), Len(EndBlocoEspecial) + 1, 12)) = "COMERCIALFIM" Then EndVideoEspS(VC1) = EndVideoEsp(A) : VC1 += 1
             Next
             If BlocoEspecialNVS < VC1 Then
-                ModoSeguirRegras = BlocoEspecialNVS
+                NumTocar = BlocoEspecialNVS
             Else
-                ModoSeguirRegras = VC1
+                NumTocar = VC1
             End If
             If BlocoEspecialTipo = 0 Then
                 'modo sequencial
@@ -979,22 +979,22 @@ Public Class Video
                     If AtuVideo = VC1 - 1 Then If A < BlocoEspecialNVS Then AtuVideo = -1
                 Next
             Else
-                For Item = 0 To ModoSeguirRegras - 1
-                    GatduVideo = False
-                    While GatduVideo = False
+                For Item = 0 To NumTocar - 1
+                    NoSeq = False
+                    While NoSeq = False
                         VideoAtu2 = gerador.Next(0, VC1)
-                        GatduVideo = True
+                        NoSeq = True
                         For Sequ = 0 To Item - 1
                             If OrdemTocarS(Sequ) = VideoAtu2 Then
-                                GatduVideo = False
+                                NoSeq = False
                                 Sequ = Item + 1
                             End If
                         Next
-                        If GatduVideo = True Then OrdemTocarS(Item) = VideoAtu2
+                        If NoSeq = True Then OrdemTocarS(Item) = VideoAtu2
                     End While
                 Next
             End If
-            For Item = 0 To ModoSeguirRegras - 1
+            For Item = 0 To NumTocar - 1
                 EndVideoEsp2(VC) = EndVideoEspS(OrdemTocarS(Item))
                 VC += 1
             Next

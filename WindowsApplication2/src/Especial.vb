@@ -174,7 +174,7 @@ Public Class Especial
         Dim arquivo As System.IO.StreamReader
         Dim DiretorioS As String
         Dim LinhaL As String
-        Dim Chave As String
+        Dim NumMsg As String
 
         Try
 
@@ -242,11 +242,11 @@ Public Class Especial
 
                             TesteS2 = BuscarTextoAte(LinhaL, Cursor, ";")
 
-                            Chave = BuscarTextoAte(LinhaL, Cursor, ";")
+                            NumMsg = BuscarTextoAte(LinhaL, Cursor, ";")
 
-                            If Val(Chave) > 0 Then
+                            If Val(NumMsg) > 0 Then
 
-                                For j = 0 To Val(Chave) - 1
+                                For j = 0 To Val(NumMsg) - 1
 
 
                                     Conteudo(j) = BuscarTextoAte(LinhaL, Cursor, ";")
@@ -260,7 +260,7 @@ Public Class Especial
                             ' non-empty and count is above zero. MSG stores type 2 and MSGSAPI
                             ' stores type 3. For example, a count of 2 gives VHMsgQ = 2, and the
                             ' preset form then shows Msg1, Msg2 and CheckMsg.
-                            If TesteS2 <> "" And Conteudo(0) <> "" And ConteudoIni(0) <> "" And ConteudoFim(0) <> "" And Val(Chave) > 0 Then
+                            If TesteS2 <> "" And Conteudo(0) <> "" And ConteudoIni(0) <> "" And ConteudoFim(0) <> "" And Val(NumMsg) > 0 Then
                                 If i < 11 Then
                                     VHMsg(i) = TesteS2
                                     If UCase(TesteS) = "MSG" Then
@@ -270,10 +270,10 @@ Public Class Especial
                                     End If
 
 
-                                    VHMsgQ(i) = Val(Chave)
+                                    VHMsgQ(i) = Val(NumMsg)
 
 
-                                    For j = 0 To Val(Chave) - 1
+                                    For j = 0 To Val(NumMsg) - 1
                                         VHMsgD(j, i) = Conteudo(j)
                                         VHMsgIni(j, i) = ConteudoIni(j)
                                         VHMsgFim(j, i) = ConteudoFim(j)

@@ -53,47 +53,47 @@ Public Class RegistrarDados
     ''' </summary>
     Function ChecarDados() As Boolean
         If Loja.Text = "" Then
-            MsgBox("O Campo 'Loja' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Loja' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Loja.Focus()
             Return False
         End If
         If DDD1.Text = "" Then
-            MsgBox("O Campo 'DDD' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'DDD' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             DDD1.Focus()
             Return False
         End If
         If Tel1.Text = "" Then
-            MsgBox("O Campo 'Telefone 1' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Telefone 1' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Tel1.Focus()
             Return False
         End If
         If EMail.Text = "" Then
-            MsgBox("O Campo 'E-Mail' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'E-Mail' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             EMail.Focus()
             Return False
         End If
         If Endereco.Text = "" Then
-            MsgBox("O Campo 'Endereço' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Endereço' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Endereco.Focus()
             Return False
         End If
         If Bairro.Text = "" Then
-            MsgBox("O Campo 'Bairro' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Bairro' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Bairro.Focus()
             Return False
         End If
         If Cidade.Text = "" Then
-            MsgBox("O Campo 'Cidade' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Cidade' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Cidade.Focus()
             Return False
         End If
         If Estado.Text = "" Then
-            MsgBox("O Campo 'Estado' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'Estado' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             Estado.Focus()
             Return False
         End If
         If CEP.Text = "" Then
-            MsgBox("O Campo 'CEP' é obrigatório", 48, "Formulário de Cadastro")
+            MsgBox("O Campo 'CEP' é obrigatório", MsgBoxStyle.Exclamation, "Formulário de Cadastro")
             CEP.Focus()
             Return False
         End If

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job P22, the update dialog, opened as the player opens it (OpConcluido cleared, OpTipoAtu set,
+''' The update dialog, opened as the player opens it (OpConcluido cleared, OpTipoAtu set,
 ''' Atualizar.ShowDialog), behind the licence. The files come from the update server's stand-in
 ''' (stubs/ServidorAtualizacao), reached through http_proxy as the player sees it when started so.
 ''' </summary>

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Settings (P18: tools button, FormSenha, Config saving config.ini and ritmo.ini for the player to
-''' read back) and the video window (P19: Video playing test clips and a special block), behind the
+''' Settings (tools button, FormSenha, Config saving config.ini and ritmo.ini for the player to
+''' read back) and the video window (Video playing test clips and a special block), behind the
 ''' licence.
 ''' </summary>
 Public Class ConfigTests
@@ -19,7 +19,7 @@ Public Class ConfigTests
         File.WriteAllBytes(arquivo, b.ToArray())
     End Sub
 
-    <Fact> Public Sub P18_FerramentasSoComASenhaAbreConfig_QueSalvaOQueOPlayerLe()
+    <Fact> Public Sub BotaoFerramentas_SoComASenhaAbreConfig_QueSalvaOQueOPlayerLe()
         NovaInstalacao()
         Liberar()
         TipoFundo = 0
@@ -95,7 +95,7 @@ Public Class ConfigTests
         Player().AbrirConfig() ' back to a fresh installation's settings
     End Sub
 
-    <Fact> Public Sub P19_VideoTocaOFundoEEntraESaiDoBlocoEspecial()
+    <Fact> Public Sub Video_TocaOFundoEEntraESaiDoBlocoEspecial()
         Dim raiz = Path.Combine(Path.GetTempPath(), "video-" & Guid.NewGuid().ToString("N"))
         For Each n In {"fundo/a", "fundo/b", "especial/INICIO", "especial/COMERCIALINI1", "especial/clipe1", "especial/COMERCIALFIM1", "especial/FIM"}
             Clip(raiz & "/" & n & ".mp4")

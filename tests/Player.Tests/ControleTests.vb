@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs P15-P17, P20, P21, P23 and P24, behind the licence: remote commands (controle\*.cre, Timer10),
+''' Behind the licence: remote commands (controle\*.cre, Timer10),
 ''' radio mode (ListaMusicas, EndXML\NNNN.sdf), the jukebox file, the playlist window (ModoQualidade),
 ''' DJ folders, the debug window and the helpers Timer9 starts. FecharPlayer ends with End, which would
 ''' end the test runner: it is checked by hand (see the report).

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Playback (jobs P5-P10) behind the licence check, on the media stand-ins: the queue is what the
+''' Playback behind the licence check, on the media stand-ins: the queue is what the
 ''' companion program leaves (list\NNNNNN_CCCCCCC_RRR.lre and temp\NNNNNN.mrt, silent audio made
 ''' here), with the catalogue redb.rdb, and the form's timers run by pumping the message loop.
 ''' </summary>
@@ -60,7 +60,7 @@ Public Class PlaybackTests
     End Function
 
     <Theory, InlineData(1), InlineData(2)>
-    Public Sub P5_TocaAFilaComCrossfade(motor As Integer)
+    Public Sub Timer1_TocaAFilaComCrossfade(motor As Integer)
         Using f = Ligar(motor)
             Enfileirar(1, 1, 6, 45)
             Assert.True(Ate(Function() Estado(f) = 2))
@@ -87,7 +87,7 @@ Public Class PlaybackTests
 
     ' The queue is taken in name order, as Windows lists the folder, whatever order the files came in.
     <Fact>
-    Public Sub P5_FilaSegueAOrdemDosNomes()
+    Public Sub MusicaAvancar_FilaSegueAOrdemDosNomes()
         Using f = Ligar(2)
             For n = 5 To 1 Step -1
                 Enfileirar(n, n, 30)
@@ -99,7 +99,7 @@ Public Class PlaybackTests
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>
-    Public Sub P6_PausaRetomaAvancaEPula(motor As Integer)
+    Public Sub BotoesETeclas_PausaRetomaAvancaEPula(motor As Integer)
         Using f = Ligar(motor, New Dictionary(Of Integer, String) From {{42, "10"}})
             f.BVolume.Value = 20
             Enfileirar(1, 1, 30)
@@ -136,7 +136,7 @@ Public Class PlaybackTests
     End Sub
 
     <Fact>
-    Public Sub P7_AprovaEQuarentenaUmaVezPorMusica()
+    Public Sub BotoesAprovadoEQuarentena_AprovaEQuarentenaUmaVezPorMusica()
         Using f = Ligar(2)
             Enfileirar(1, 1, 30)
             Assert.True(Ate(Function() Estado(f) = 2))
@@ -158,7 +158,7 @@ Public Class PlaybackTests
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>
-    Public Sub P8_VolumeDoCanalEPainel(motor As Integer)
+    Public Sub BVolume_VolumeDoCanalEPainel(motor As Integer)
         Using f = Ligar(motor)
             Enfileirar(1, 1, 30)
             Assert.True(Ate(Function() Estado(f) = 2))
@@ -174,7 +174,7 @@ Public Class PlaybackTests
     End Sub
 
     <Fact>
-    Public Sub P9_RitmoManualEPorHorario()
+    Public Sub BRitmo_RitmoManualEPorHorario()
         ' Lines 14-15: Timer7 steps 20 every minute; 40-41: the rhythm range 20-80; ritmo.ini: 8 all day.
         Using f = Ligar(2, New Dictionary(Of Integer, String) From {{14, "1"}, {15, "20"}, {40, "20"}, {41, "80"}})
             File.WriteAllLines(APPPath & "ritmo.ini", Enumerable.Repeat("8", 48))
@@ -205,7 +205,7 @@ Public Class PlaybackTests
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>
-    Public Sub P10_MostraAtualAnteriorCapaRelogioERestante(motor As Integer)
+    Public Sub Labels_MostraAtualAnteriorCapaRelogioERestante(motor As Integer)
         Using f = Ligar(motor)
             Enfileirar(1, 1, 30)
             Assert.True(Ate(Function() Estado(f) = 2))

@@ -58,7 +58,7 @@ Public Class StartTests
 
     ' A first run: no dirplayer in config.ini, so Config opens with its own defaults; the folder typed and saved
     ' there is read back, with no background video.
-    <Fact> Public Sub P2_PrimeiraExecucao_ConfigGravaODirplayerSemFundo()
+    <Fact> Public Sub AbrirEndDirPlayer_PrimeiraExecucao_ConfigGravaODirplayerSemFundo()
         Dim dirplayer = NovaInstalacao(New Dictionary(Of Integer, String) From {{3, ""}})
         Player().AbrirEndDirPlayer()
         Player().AbrirConfig(1) ' as Form1_Load reads the settings before Config, leaving no background from an earlier test

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Jingles from the folder and from VH.txt, scheduled spots (Spot.txt and VH.txt's schedule), the
-''' Especial window with LancarMensagem, and the emergency message (jobs P11-P14), behind the licence
+''' Especial window with LancarMensagem, and the emergency message, behind the licence
 ''' check, on the main form's default instance that these forms and modules reach.
 ''' </summary>
 Public Class VinhetaTests

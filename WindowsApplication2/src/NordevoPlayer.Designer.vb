@@ -302,7 +302,7 @@ Partial Class NordevoPlayer
         Me.BotaoShopping.Location = New System.Drawing.Point(344, 10)
         Me.BotaoShopping.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
         Me.BotaoShopping.Name = "BotaoShopping"
-        Me.BotaoShopping.Size = New System.Drawing.Size(EfeitoLabelNomeChar, 25)
+        Me.BotaoShopping.Size = New System.Drawing.Size(27, 25)
         Me.BotaoShopping.TabIndex = 43
         Me.BotaoShopping.Visible = False
         '
@@ -363,7 +363,7 @@ Partial Class NordevoPlayer
         Me.BRitmo.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.BRitmo.Size = New System.Drawing.Size(243, 38)
         Me.BRitmo.SmallChange = 1
-        Me.BRitmo.TabIndex = EfeitoLabelNomeChar
+        Me.BRitmo.TabIndex = 27
         Me.BRitmo.TickFrequency = 1
         Me.BRitmo.TickStyle = System.Windows.Forms.TickStyle.BottomRight
         Me.BRitmo.Value = 50

@@ -472,7 +472,7 @@ Public Class Form1
         Try
             ' If the key is missing, OpenSubKey gives Nothing and GetValue throws. The catch then
             ' reports that the player is not installed and ends the program.
-            regKey = regKey.OpenSubKey("SOFTWARE\\TelteRel\\NordevoPlayer")
+            regKey = regKey.OpenSubKey("SOFTWARE\TelteRel\NordevoPlayer")
             val = regKey.GetValue("Diretorio")
         Catch ex As Exception
             MsgBox("O NordevoPlayer não se encontra instalado. Instale o Nordevo Player primeiro, depois rode a atualização")

@@ -559,7 +559,7 @@ Partial Public Class NordevoPlayer
 
     ''' <summary>
     ''' Loads scheduled spot announcements from Spot.txt. Name slots 0 to 100 are cleared first.
-    ''' Every line is read into sArray, and each line that parses, has a code above 0 and whose file
+    ''' Every line is read into sArray, and each line that parses, has a weekday above 0 and whose file
     ''' exists in the SPOT folder is handed to LancarShopping3 with the running counter NSound.
     ''' </summary>
     Public Sub CarregarShopping()
@@ -570,7 +570,7 @@ Partial Public Class NordevoPlayer
             i = i + 1
         Loop Until i > 100
         Dim sArray(0 To 2048) As String
-        Dim vCodS, vCodS1, vNomeS, vArquivoS, vSegundosS, vHoraInicioS, vHoraFinalS, vFinalSemanaS, vDiaSemanaS, vLixo2, vClienteS As String
+        Dim vDiaS, vCodS1, vHoraS, vArquivoS, vSegundosS, vHoraInicioS, vHoraFinalS, vFinalSemanaS, vDiaSemanaS, vDescricaoS, vClienteS As String
         Dim vHoraInicial, vHoraFinal, vDia As String
         Dim NSound As Integer = 0
         Dim vNumLinhas As Integer = 0
@@ -603,20 +603,20 @@ Partial Public Class NordevoPlayer
             For i = 0 To vNumLinhas - 1
                 ' The output variables are cleared before each line, so every line starts from
                 ' empty values.
-                vCodS = ""
-                vNomeS = ""
-                vLixo2 = ""
+                vDiaS = ""
+                vHoraS = ""
+                vDescricaoS = ""
                 vArquivoS = ""
                 vSegundosS = ""
                 vHoraInicioS = ""
                 vHoraFinalS = ""
                 vFinalSemanaS = ""
 
-                If PegarDados(sArray(i), vCodS, vNomeS, vLixo2, vArquivoS, vSegundosS, 4, vHoraInicioS, vHoraFinalS, vFinalSemanaS) Then
-                    ' Val returns 0 for a non-numeric code, so such lines are skipped.
-                    If Val(vCodS) > 0 Then
+                If PegarDados(sArray(i), vDiaS, vHoraS, vDescricaoS, vArquivoS, vSegundosS, 4, vHoraInicioS, vHoraFinalS, vFinalSemanaS) Then
+                    ' Val returns 0 for a non-numeric weekday, so such lines are skipped.
+                    If Val(vDiaS) > 0 Then
                         If ChecarArquivo(APPPath & "SPOT\" & vArquivoS) Then
-                            LancarShopping3(CInt(Val(vCodS)), vLixo2, APPPath & "SPOT\" & vArquivoS, vNomeS, NSound)
+                            LancarShopping3(CInt(Val(vDiaS)), vDescricaoS, APPPath & "SPOT\" & vArquivoS, vHoraS, NSound)
                         End If
                     End If
                 End If

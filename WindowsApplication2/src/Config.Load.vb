@@ -49,7 +49,7 @@ Partial Public Class Config
         MudarDados = False
         ComboEngine.Items.Add("ZLIB")
         ComboEngine.Items.Add("WMV")
-        ' Index 1 makes WMV, the second item, the default encoder choice.
+        ' Index 1 makes WMV, the second item, the default sound engine.
         ComboEngine.SelectedIndex = 1
 
         ' col is reused here as a row index, and 0 selects the weekday row to match ComboRitmo's

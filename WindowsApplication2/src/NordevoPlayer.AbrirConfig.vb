@@ -234,7 +234,7 @@ Partial Public Class NordevoPlayer
 
             ImagemFundo = MyFile.ReadLine()
 
-            ' The AI mode is the 52nd line.
+            ' The AI mode is the 45th line.
             x = MyFile.ReadLine()
             CModoAi = Val(x)
 

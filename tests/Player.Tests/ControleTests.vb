@@ -2,7 +2,7 @@
 ''' Behind the licence: remote commands (controle\*.cre, Timer10),
 ''' radio mode (ListaMusicas, EndXML\NNNN.sdf), the jukebox file, the playlist window (ModoQualidade),
 ''' DJ folders, the debug window and the helpers Timer9 starts. FecharPlayer ends with End, which would
-''' end the test runner: it is checked by hand (see the report).
+''' end the test runner: it is checked by hand.
 ''' </summary>
 Public Class ControleTests
     Implements IDisposable

@@ -5,7 +5,6 @@ Partial Public Class NordevoPlayer
     Inherits System.Windows.Forms.Form
 
     Private Const EfeitoLabelArtistaChar As Integer = 13
-    Private Const EfeitoLabelNomeChar As Integer = 27
     Private Const EfeitoLabelArtistaChar2 As Integer = 19
 
     Function MusicaFF()
